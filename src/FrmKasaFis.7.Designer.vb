@@ -1,0 +1,51 @@
+Partial Class FrmKasaFis
+    Inherits DevExpress.XtraBars.Ribbon.RibbonForm
+
+    Friend WithEvents btnIlk As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents XtraTabControl2 As DevExpress.XtraTab.XtraTabControl
+    Friend WithEvents tab1Sirket As DevExpress.XtraTab.XtraTabPage
+    Friend WithEvents txtkasfissevno As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents txtkasfistransrefno As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents txtkasfistranstar As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents txtfistransedildi As DevExpress.XtraEditors.CheckEdit
+    Friend WithEvents LabelControl31 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents LabelControl32 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents LabelControl33 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents txtkasfistopkasrefno As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents txtkasfismuhrefno As DevExpress.XtraEditors.ButtonEdit
+    Friend WithEvents txtkasfistopcarrefno As DevExpress.XtraEditors.ButtonEdit
+    Friend WithEvents LabelControl28 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents LabelControl29 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents LabelControl30 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents txtkasfiskaynak As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents txtkasfisrefno As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents txtkasfiskarsirefno As DevExpress.XtraEditors.ButtonEdit
+    Friend WithEvents LabelControl25 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents LabelControl26 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents LabelControl27 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents GroupControl3 As DevExpress.XtraEditors.GroupControl
+    Friend WithEvents txtkasfisdovtar As DevExpress.XtraEditors.DateEdit
+    Friend WithEvents colKasKarsiKasKod As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents colKasKarsiKasAdi As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents BarButtonGroup1 As DevExpress.XtraBars.BarButtonGroup
+    Friend WithEvents btnYeniKasaKarti As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents btnSeciliKasaKartiBilgileri As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents btnSeciliKarsiKasaKarti As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents BarHeaderItem1 As DevExpress.XtraBars.BarHeaderItem
+    Friend WithEvents btnYeniMusteriKarti As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents btnSeciliMusteriEkstresi As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents BarHeaderItem2 As DevExpress.XtraBars.BarHeaderItem
+    Friend WithEvents btnSeciliMusteriBilgileri As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents BarSubItem1 As DevExpress.XtraBars.BarSubItem
+    Friend WithEvents btnDetayBilgii As DevExpress.XtraBars.BarSubItem
+    Friend WithEvents btnKayitBilgi As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents LabelControl5 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents LabelControl6 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents LabelControl7 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents txtkasfistar As DevExpress.XtraEditors.DateEdit
+    Friend WithEvents txtkasfisaciklama1 As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents txtkasfisevrakno1 As DevExpress.XtraEditors.ButtonEdit
+    Friend WithEvents n2CalcEdit As DevExpress.XtraEditors.Repository.RepositoryItemCalcEdit
+    Friend WithEvents n5CalcEdit As DevExpress.XtraEditors.Repository.RepositoryItemCalcEdit
+    Friend WithEvents GridColumn86 As DevExpress.XtraGrid.Columns.GridColumn
+End Class

@@ -1,0 +1,56 @@
+Partial Class FrmKasaKarti
+    Inherits DevExpress.XtraEditors.XtraForm
+
+    Friend WithEvents txtkasyetkili3 As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents txtkasyetkili2 As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents txtkasyetkili As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents txtkasadi3 As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents txtkasadi2 As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents txtkasadi As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents GroupControl2 As DevExpress.XtraEditors.GroupControl
+    Friend WithEvents GroupControl3 As DevExpress.XtraEditors.GroupControl
+    Friend WithEvents GroupControl4 As DevExpress.XtraEditors.GroupControl
+    Friend WithEvents GroupControl5 As DevExpress.XtraEditors.GroupControl
+    Friend WithEvents txtkasenaz As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents XtraTabControl1 As DevExpress.XtraTab.XtraTabControl
+    Friend WithEvents tabBakiyeBilgi As DevExpress.XtraTab.XtraTabPage
+    Friend WithEvents tabHareket As DevExpress.XtraTab.XtraTabPage
+    Friend WithEvents GridControl1 As DevExpress.XtraGrid.GridControl
+    Friend WithEvents GridViewKasaBakiye As DevExpress.XtraGrid.Views.Grid.GridView
+    Friend WithEvents GridControl2 As DevExpress.XtraGrid.GridControl
+    Friend WithEvents GridViewKasaHareket As DevExpress.XtraGrid.Views.Grid.GridView
+    Friend WithEvents BarManager1 As DevExpress.XtraBars.BarManager
+    Friend WithEvents Bar1 As DevExpress.XtraBars.Bar
+    Friend WithEvents btnKaydet As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents btnSil As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents btnKapat As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents barDockControlTop As DevExpress.XtraBars.BarDockControl
+    Friend WithEvents barDockControlBottom As DevExpress.XtraBars.BarDockControl
+    Friend WithEvents barDockControlLeft As DevExpress.XtraBars.BarDockControl
+    Friend WithEvents barDockControlRight As DevExpress.XtraBars.BarDockControl
+    Friend WithEvents PanelControl1 As DevExpress.XtraEditors.PanelControl
+    Friend WithEvents txtkassevno As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents LabelControl7 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents LabelControl6 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents txtkasacik5 As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents lblacik5 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents txtkasacik4 As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents lblacik4 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents txtkasacik3 As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents lblacik3 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents txtkasacik2 As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents lblacik2 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents txtkasacik1 As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents lblacik1 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents GroupControl1 As DevExpress.XtraEditors.GroupControl
+    Friend WithEvents BarButtonItem4 As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents BarButtonItem5 As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents btnListe As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents btnDetayBilgi As DevExpress.XtraBars.BarSubItem
+    Friend WithEvents btnKayitBilgisi As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents BarButtonItem7 As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents txtkasdovkod As DevExpress.XtraEditors.ButtonEdit
+    Friend WithEvents txtkasdovtur As DevExpress.XtraEditors.ButtonEdit
+    Friend WithEvents txtkassontahsiltar As DevExpress.XtraEditors.DateEdit
+    Friend WithEvents txtkassontediyetar As DevExpress.XtraEditors.DateEdit
+End Class

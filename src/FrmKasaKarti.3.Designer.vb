@@ -1,0 +1,62 @@
+Partial Class FrmKasaKarti
+    Inherits DevExpress.XtraEditors.XtraForm
+
+    Friend WithEvents txtkassononaytar As DevExpress.XtraEditors.DateEdit
+    Friend WithEvents txtkasozkod1 As DevExpress.XtraEditors.ButtonEdit
+    Friend WithEvents txtkasozkod2 As DevExpress.XtraEditors.ButtonEdit
+    Friend WithEvents txtkasozkod3 As DevExpress.XtraEditors.ButtonEdit
+    Friend WithEvents txtkasozkod4 As DevExpress.XtraEditors.ButtonEdit
+    Friend WithEvents txtkasozkod5 As DevExpress.XtraEditors.ButtonEdit
+    Friend WithEvents txtkasmuhkodu As DevExpress.XtraEditors.ButtonEdit
+    Friend WithEvents txtdurum As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents txtkascalflag As DevExpress.XtraEditors.LookUpEdit
+
+    Friend WithEvents btnYeni As DevExpress.XtraBars.BarButtonItem
+    Friend WithEvents txtkastarkontrol As DevExpress.XtraEditors.LookUpEdit
+    Friend WithEvents txtkastersbak As DevExpress.XtraEditors.LookUpEdit
+    Friend WithEvents GroupControl6 As DevExpress.XtraEditors.GroupControl
+    Friend WithEvents SplitContainerControl1 As DevExpress.XtraEditors.SplitContainerControl
+    Friend WithEvents PivotGridControl1 As DevExpress.XtraPivotGrid.PivotGridControl
+    Friend WithEvents PivotGridField1 As DevExpress.XtraPivotGrid.PivotGridField
+    Friend WithEvents PivotGridField2 As DevExpress.XtraPivotGrid.PivotGridField
+    Friend WithEvents PivotGridField3 As DevExpress.XtraPivotGrid.PivotGridField
+    Friend WithEvents PivotGridField4 As DevExpress.XtraPivotGrid.PivotGridField
+    Friend WithEvents btnSonraki As DevExpress.XtraBars.BarLargeButtonItem
+    Private WithEvents btnOnceki As DevExpress.XtraBars.BarLargeButtonItem
+    Friend WithEvents GridColumn1 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents GridColumn2 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents GridColumn3 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents GridColumn4 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents GridColumn5 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents GridColumn6 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents GridColumn7 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents GridColumn9 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents GridColumn10 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents GridColumn11 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents GridColumn12 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents GridColumn13 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents GridColumn14 As DevExpress.XtraGrid.Columns.GridColumn
+    Friend WithEvents txtkasencok As DevExpress.XtraEditors.TextEdit
+    Friend WithEvents LabelControl8 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents LabelControl5 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents LabelControl4 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents LabelControl3 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents LabelControl2 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents LabelControl1 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents LabelControl21 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents LabelControl20 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents LabelControl24 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents LabelControl23 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents LabelControl22 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents lblozkod5 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents lblozkod4 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents lblozkod3 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents lblozkod2 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents lblozkod1 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents LabelControl19 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents LabelControl18 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents LabelControl17 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents LabelControl16 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents LabelControl15 As DevExpress.XtraEditors.LabelControl
+    Friend WithEvents LabelControl9 As DevExpress.XtraEditors.LabelControl
+End Class
