@@ -37,11 +37,11 @@ Public Module Baslat
 
         Dim Baglan As New SqlConnection(Ayar.Baglanti)
         Baglan.Open()
-        Command = New SqlCommand("", Baglan)
+        Islemler.Command = New SqlCommand("", Baglan)
 
         DtKullanicilar = New System.Data.DataTable
-        Command.CommandText = "SELECT KULKOD,KULADI,KULYETKIKOD,KULKISITKOD,KULSEVNO FROM " & MasterName & "..TKULDETAY"
-        Using Adp As New SqlDataAdapter(Command)
+        Islemler.Command.CommandText = "SELECT KULKOD,KULADI,KULYETKIKOD,KULKISITKOD,KULSEVNO FROM " & MasterName & "..TKULDETAY"
+        Using Adp As New SqlDataAdapter(Islemler.Command)
             Adp.Fill(DtKullanicilar)
         End Using
         Dim Kul = DtKullanicilar.Select("KULKOD='" & KulKod.Replace("'", "''") & "'")

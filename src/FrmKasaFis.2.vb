@@ -217,7 +217,7 @@ WHERE (KASKOD + ' ' + KASADI ) LIKE '%'+ @kod +'%'"
             Msg.Hata(ex)
         End Try
     End Sub
-    Private Sub txtfiskarkod_ButtonClick(sender As Object, e As ButtonPressedEventArgs) Handles txtKasFisKarKod.ButtonClick
+    Private Sub txtfiskarkod_ButtonClick(sender As Object, e As ButtonPressedEventArgs) Handles txtKasFisKarKod.ButtonClick, txtKasFisKarAd.ButtonClick
         Try
             Dim _Form As New FrmListKasaKart(True)
             If _Form.ShowDialog = DialogResult.OK Then
@@ -227,7 +227,7 @@ WHERE (KASKOD + ' ' + KASADI ) LIKE '%'+ @kod +'%'"
             Msg.Hata(ex)
         End Try
     End Sub
-    Private Sub txtfiskod_ButtonClick(sender As Object, e As ButtonPressedEventArgs) Handles txtkasfiskod.ButtonClick
+    Private Sub txtfiskod_ButtonClick(sender As Object, e As ButtonPressedEventArgs) Handles txtkasfiskod.ButtonClick, txtkasfisad.ButtonClick
         Try
             Dim _Form As New FrmListKasaKart(True)
             If _Form.ShowDialog = DialogResult.OK Then

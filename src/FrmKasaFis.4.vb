@@ -237,7 +237,6 @@ Partial Public Class FrmKasaFis
             Msg.Hata(ex)
         End Try
     End Sub
-    Public Property bekle As Boolean
 
 #Region "Kayit Bilgisi"
 

@@ -26,16 +26,6 @@ Partial Public Class FrmKasaFis
     Friend WithEvents DateEdit1 As DevExpress.XtraEditors.DateEdit
 
     ''' <summary>
-    ''' Auto-implemented Boolean property, so it starts as False until some code sets it.
-    ''' </summary>
-    Private Property bekle As Boolean
-
-    ''' <summary>
-    ''' Starts as False like bekle. It is a separate flag, and setting one never changes the other.
-    ''' </summary>
-    Private Property Kolonbekle As Boolean
-
-    ''' <summary>
     ''' TipFis and TipGenel have two different types from MdlFisTip, so a value of one cannot be
     ''' stored in the other without conversion.
     ''' </summary>

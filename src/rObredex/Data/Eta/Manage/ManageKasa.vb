@@ -39,10 +39,31 @@ Namespace rObredex.Data.Eta.Manage
             KulKod = _KulKod
         End Sub
 
+        ''' <summary>
+        ''' Saves each card as the card form does: the row is deleted and inserted again, then its
+        ''' balances are rebuilt and its log row written.
+        ''' </summary>
         Public Sub InsertKasa(_Kasa As List(Of KASAKART))
             Try
+                Dim Mzn As New Mizan(Command)
+                Dim Genel As New Genel(Command)
+                For Each Kart In _Kasa
+                    ExecuteTextParams("DELETE FROM KASAKART WHERE KASKOD=@P0", Kart.KASKOD)
+                    ExecuteTextParams("INSERT INTO KASAKART(KASKOD,KASADI,KASADI2,KASADI3,KASYETKILI,KASYETKILI2,KASYETKILI3,KASACIK1,KASACIK2,KASACIK3,KASACIK4," & vbCrLf &
+                                    "KASACIK5,KASOZKOD1,KASOZKOD2,KASOZKOD3,KASOZKOD4,KASOZKOD5,KASMUHKODU,KASSEVNO,KASDOVKOD,KASDOVTUR,KASCALFLAG," & vbCrLf &
+                                    "KASTERSBAK,KASTARKONT,KASENAZTUT,KASENFAZLATUT,KASSONTAHTAR,KASSONTEDTAR,KASONAYTAR) " & vbCrLf &
+                                    "VALUES(@P0,@P1,@P2,@P3,@P4,@P5,@P6,@P7,@P8,@P9,@P10,@P11,@P12,@P13,@P14,@P15,@P16,@P17,@P18,@P19,@P20,@P21,@P22,@P23,@P24,@P25,@P26,@P27,@P28)",
+                                    Kart.KASKOD, Kart.KASADI, Kart.KASADI2, Kart.KASADI3, Kart.KASYETKILI, Kart.KASYETKILI2, Kart.KASYETKILI3,
+                                    Kart.KASACIK1, Kart.KASACIK2, Kart.KASACIK3, Kart.KASACIK4, Kart.KASACIK5,
+                                    Kart.KASOZKOD1, Kart.KASOZKOD2, Kart.KASOZKOD3, Kart.KASOZKOD4, Kart.KASOZKOD5, Kart.KASMUHKODU,
+                                    Kart.KASSEVNO, Kart.KASDOVKOD, Kart.KASDOVTUR, Kart.KASCALFLAG, Kart.KASTERSBAK, Kart.KASTARKONT,
+                                    Con.DecimalToSting(Kart.KASENAZTUT), Con.DecimalToSting(Kart.KASENFAZLATUT),
+                                    Con.DateToSting(Kart.KASSONTAHTAR), Con.DateToSting(Kart.KASSONTEDTAR), Con.DateToSting(Kart.KASONAYTAR))
+                    Mzn.Kasa(Kart.KASKOD)
+                    Genel.SetSirketLog(Obredex.Enums.Moduller.Kasa, KulKod, 0, Kart.KASKOD, SirlogKytTipi.Kayıt, SirlogKonu.Ekleme)
+                Next
             Catch ex As Exception
-
+                Throw ex
             End Try
         End Sub
 
@@ -716,7 +737,7 @@ Namespace rObredex.Data.Eta.Manage
                 "SELECT @KASREFNO AS KASREF,* FROM FIS INNER JOIN " & SirketName & "..KASAFIS ON KASFISREFNO=@KASREFNO)SS" & vbCrLf &
                 "" & vbCrLf &
                 "IF @EVRNO>0 BEGIN" & vbCrLf &
-                "update " & SirketName & "..EVRAKNO SET EVRNO=(@EVRNO-1) + ISNULL((SELECT COUNT(*) FROM " & SirketName & "..KASAHAR WHERE KASHARREFNO=@KASREFNO AND KASHARCARKOD<>''),0)" & vbCrLf &
+                "update " & SirketName & "..EVRAKNO SET EVRNO=@EVRNO + ISNULL((SELECT COUNT(DISTINCT KASHARCARKOD) FROM " & SirketName & "..KASAHAR WHERE KASHARREFNO=@KASREFNO AND KASHARCARKOD<>''),0)" & vbCrLf &
                 "WHERE EVRNOMODUL=2 AND EVRSIRANO=@CAREVRNO " & vbCrLf &
                 "END"
                 Command.ExecuteNonQuery()

@@ -1,0 +1,3 @@
+' Namespace imported by the cash voucher form; it holds nothing of its own.
+Namespace CariFis
+End Namespace
