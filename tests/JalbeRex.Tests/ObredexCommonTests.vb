@@ -58,10 +58,13 @@ Public Class YetkiDonemTests
     <Fact>
     Public Sub Donem_KapaliVeyaTanimsizDonemReddedilir()
         Sunucu.Deger("INSERT INTO DONEM (DONEMMODUL, DONEMBASTAR, DONEMBITTAR, DONEMKAPALI) VALUES (37, '20010101', '20011231', 1)")
-        Assert.True(Params.Controls.DonemKontrol(Today, Enums.Moduller.Kasa, False))
-        Assert.True(Params.Controls.DonemKontrol("", Enums.Moduller.Kasa, False))
-        Assert.False(Params.Controls.DonemKontrol(New Date(2001, 6, 15), Enums.Moduller.Kasa, False))
-        Assert.False(Params.Controls.DonemKontrol("15.06.1990", Enums.Moduller.Kasa, False))
+        Using E As New Ekran
+            Assert.True(Params.Controls.DonemKontrol(Today, Enums.Moduller.Kasa))
+            Assert.True(Params.Controls.DonemKontrol("", Enums.Moduller.Kasa))
+            Assert.False(Params.Controls.DonemKontrol(New Date(2001, 6, 15), Enums.Moduller.Kasa))
+            Assert.False(Params.Controls.DonemKontrol("15.06.1990", Enums.Moduller.Kasa))
+            Assert.Equal(2, E.Mesajlar.Count)
+        End Using
         Assert.Equal(0, Islemler.Command.Parameters.Count)
     End Sub
 

@@ -2,16 +2,12 @@ Imports ObredexCommon.Obredex.SQL
 
 Namespace Obredex.Params
     Public NotInheritable Class Controls
-        ''' <summary>True when the date lies in an open period of the module; otherwise a message and False.</summary>
-        Public Shared Function DonemKontrol(tarih As Object, modul As Enums.Moduller) As Boolean
-            Return DonemKontrol(tarih, modul, True)
-        End Function
-
         ''' <summary>
-        ''' The periods of DONEM (DONEMMODUL, DONEMBASTAR, DONEMBITTAR, DONEMKAPALI) that cover the date must exist and all
-        ''' be open. An empty date is today's (the voucher takes Now when saved without one).
+        ''' True when the date lies in an open period of the module; otherwise a message and False. The periods of DONEM
+        ''' (DONEMMODUL, DONEMBASTAR, DONEMBITTAR, DONEMKAPALI) that cover the date must exist and all be open. An empty
+        ''' date is today's (the voucher takes Now when saved without one).
         ''' </summary>
-        Public Shared Function DonemKontrol(tarih As Object, modul As Enums.Moduller, mesajGoster As Boolean) As Boolean
+        Public Shared Function DonemKontrol(tarih As Object, modul As Enums.Moduller) As Boolean
             Dim Tar As Date = If(tarih Is Nothing OrElse IsDBNull(tarih) OrElse tarih.ToString.Trim = "", Today, CDate(tarih)).Date
             Dim Dt = Sorgu.Tablo(Islemler.Command, "SELECT DONEMBASTAR, DONEMBITTAR, DONEMKAPALI FROM DONEM WHERE DONEMMODUL=@MODUL",
                                  "@MODUL", CInt(modul))
@@ -23,7 +19,7 @@ Namespace Obredex.Params
                 Mesaj = Tar.ToString("dd.MM.yyyy") & " Tarihi Kapalı Bir Döneme Ait ..."
             End If
             If Mesaj = "" Then Return True
-            If mesajGoster Then Call New Editors.Messages().Mesaj(Mesaj & vbCrLf & "Kayıt Yapılamaz.", True)
+            Call New Editors.Messages().Mesaj(Mesaj & vbCrLf & "Kayıt Yapılamaz.", True)
             Return False
         End Function
     End Class
