@@ -285,7 +285,7 @@ Partial Public Class FrmKasaFis
                             End If
 
 
-                            Control.KasaCalisma(KasTarKont, KasTaribi)
+                            If Control.KasaCalisma(KasTarKont, KasTaribi) = False Then Exit Sub
 
                             [ReadCmd].Close()
                             ' The counter desk's ledger account goes into KASHAREKCHAR2, which the

@@ -335,6 +335,12 @@ Partial Public Class FrmKasaFis
                 ' The same @REFNO parameter is used for the header and the line delete. It is
                 ' added once, before the first statement.
                 Com.Parameters.AddWithValue("@REFNO", txtkasfisrefno.Text.Trim)
+                ' Its ledger, customer and counter vouchers go with it, and its cash boxes' balances are rebuilt.
+                Call New Obredex.Data.Eta.Manage.ManageMuhasebe(Com, MasterName, KulKod).DeleteMuhasebeFis(CInt(txtkasfismuhrefno.Text))
+                Call New Obredex.Data.Eta.Manage.ManageCari(Com, MasterName, KulKod).DeleteCariTopRefFis(CInt(txtkasfistopcarrefno.Text))
+                Dim Manage As New JalbeRex.rObredex.Data.Eta.Manage.ManageKasa(Com, MasterName, KulKod)
+                Manage.DeleteKasaFis(CInt(txtkasfiskarsirefno.Text), True)
+                Manage.DeleteKasaFis(CInt(txtkasfisrefno.Text), True)
                 Com.CommandText = "delete from " & Islemler.SirketName & "..KASAFIS WHERE KASFISREFNO=@REFNO"
                 Com.ExecuteNonQuery()
 

@@ -64,7 +64,7 @@ Partial Public Class FrmKasaKarti
             sef.Rows.Add(2, "2-Uyar")
             txtkascalflag.Properties.DataSource = sef
             ' The default 1 shows "1-İzin Ver".
-            txtkascalflag.EditValue = 1
+            If txtdurum.Text <> "Eski Kart" Then txtkascalflag.EditValue = 1
             'TERS BAK GRID GRUBU
             Dim stg As New DataTable()
             stg.Columns.Add("ID", GetType(Integer))
@@ -73,7 +73,7 @@ Partial Public Class FrmKasaKarti
             stg.Rows.Add(1, "1-İzin Ver")
             stg.Rows.Add(2, "2-Uyar")
             txtkastersbak.Properties.DataSource = stg
-            txtkastersbak.EditValue = 1
+            If txtdurum.Text <> "Eski Kart" Then txtkastersbak.EditValue = 1
             'TARİH KONTROL GRID GRUBU
             Dim tgr As New DataTable()
             tgr.Columns.Add("ID", GetType(Integer))
@@ -85,7 +85,7 @@ Partial Public Class FrmKasaKarti
             tgr.Rows.Add(4, "4-Yıllık")
             txtkastarkontrol.Properties.DataSource = tgr
             ' The default 0 shows "0-Kontrol Yok".
-            txtkastarkontrol.EditValue = 0
+            If txtdurum.Text <> "Eski Kart" Then txtkastarkontrol.EditValue = 0
             bekle = False
 
             ' This inner Try lets a layout-restore failure be reported while loading still goes on

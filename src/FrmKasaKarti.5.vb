@@ -106,7 +106,7 @@ Partial Public Class FrmKasaKarti
                 Komut.CommandText = "INSERT KASAKART 
                 (KASKOD,KASADI,KASADI2,KASADI3,KASYETKILI,KASYETKILI2,KASYETKILI3,KASACIK1,KASACIK2,KASACIK3,KASACIK4,
                 KASACIK5,KASOZKOD1,KASOZKOD2,KASOZKOD3,KASOZKOD4,KASOZKOD5,KASMUHKODU,KASSEVNO,KASDOVKOD,KASDOVTUR,KASCALFLAG,
-                KASTERSBAK,KASTARKONT,KASENAZTUT,KASENFAZLATUT)
+                KASTERSBAK,KASTARKONT,KASENAZTUT,KASENFAZLATUT,KASSONTAHTAR,KASSONTEDTAR,KASONAYTAR)
                 VALUES (@KASKOD,@KASADI,@KASADI2 ,
                         @KASADI3,@KASYETKILI,@KASYETKILI2,
                         @KASYETKILI3,@KASACIK1,@KASACIK2 ,
@@ -116,7 +116,7 @@ Partial Public Class FrmKasaKarti
                         @KASSEVNO ,@KASDOVKOD,@KASDOVTUR,
                         @KASCALFLAG,@KASTERSBAK,@KASTARKONT,
                         @KASENAZTUT,
-                        @KASENFAZLATUT )"
+                        @KASENFAZLATUT,@KASSONTAHTAR,@KASSONTEDTAR,@KASONAYTAR )"
                 Komut.Parameters.Clear()
                 Komut.Parameters.AddWithValue("@KASKOD", txtkaskod.Text.ToString.Trim)
                 Komut.Parameters.AddWithValue("@KASADI", txtkasadi.Text.ToString.Trim)
@@ -136,7 +136,7 @@ Partial Public Class FrmKasaKarti
                 Komut.Parameters.AddWithValue("@KASOZKOD4", txtkasozkod4.Text.ToString.Trim)
                 Komut.Parameters.AddWithValue("@KASOZKOD5", txtkasozkod5.Text.ToString.Trim)
                 Komut.Parameters.AddWithValue("@KASMUHKODU", txtkasmuhkodu.Text.ToString.Trim)
-                Komut.Parameters.AddWithValue("@KASSEVNO", txtkassevno.Text.ToString.Trim)
+                Komut.Parameters.AddWithValue("@KASSEVNO", If(txtdurum.Text.Trim = "Yeni Kart", KulSevNo.ToString, txtkassevno.Text.ToString.Trim))
                 Komut.Parameters.AddWithValue("@KASDOVKOD", txtkasdovkod.Text.ToString.Trim)
                 Komut.Parameters.AddWithValue("@KASDOVTUR", txtkasdovtur.Text.ToString.Trim)
                 ' EditValue has to be set on these lookups. A null value throws here, and the
@@ -150,6 +150,9 @@ Partial Public Class FrmKasaKarti
                 ' precision and can turn into exponent form.
                 Komut.Parameters.AddWithValue("@KASENAZTUT", If(txtkasenaz.Text.ToString.Trim = "", "0", Replace(CSng(CDec(txtkasenaz.Text).ToString.Trim).ToString, ",", ".")))
                 Komut.Parameters.AddWithValue("@KASENFAZLATUT", If(txtkasencok.Text.ToString.Trim = "", "0", Replace(CSng(CDec(txtkasencok.Text).ToString.Trim).ToString, ",", ".")))
+                Komut.Parameters.AddWithValue("@KASSONTAHTAR", If(txtkassontahsiltar.Text.Trim = "", #1/1/1900#, CDate(txtkassontahsiltar.Text)))
+                Komut.Parameters.AddWithValue("@KASSONTEDTAR", If(txtkassontediyetar.Text.Trim = "", #1/1/1900#, CDate(txtkassontediyetar.Text)))
+                Komut.Parameters.AddWithValue("@KASONAYTAR", If(txtkassononaytar.Text.Trim = "", #1/1/1900#, CDate(txtkassononaytar.Text)))
                 Komut.ExecuteNonQuery()
 
                 ' Parameters are cleared so the INSERT values are not passed to the ledger summary

@@ -208,7 +208,7 @@ Public Class FrmListKasaKart
             ' A '*' typed by the user becomes the SQL '%' wildcard, so "merkez*kasa" matches
             ' "merkez%kasa". The term is passed as a parameter and never spliced into the SQL
             ' text.
-            cmd.Parameters.AddWithValue("@Arama", Replace(txtarama.Text.Trim, "*", "%"))
+            cmd.Parameters.AddWithValue("@Arama", txtarama.Text.Trim.Replace("*", "%"))
             cmd.Connection = Baglan
 
             Dim da As New SqlDataAdapter(cmd)

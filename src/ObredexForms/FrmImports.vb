@@ -51,7 +51,7 @@ Public Class FrmImports
             Dim Satirlar() As String = IO.File.ReadAllLines(txtDosya.Text.Trim)
             If Satirlar.Length = 0 Then Exit Sub
             Dim Ayrac As Char = If(Satirlar(0).Contains(vbTab), CChar(vbTab), ";"c)
-            Dim Tablo As DataTable = CType(View.GridControl.DataSource, DataTable)
+            Dim Tablo As System.Data.DataTable = CType(View.GridControl.DataSource, System.Data.DataTable)
             Dim Alanlar As New List(Of String)
             For Each Baslik In Satirlar(0).Split(Ayrac)
                 Dim Alan As String = Nothing

@@ -48,7 +48,7 @@ Public Class FrmListDizaynTip
                 Yazilacak.Add(String.Join(" ", Satir.ItemArray.Select(Function(d) Sutun(Yazi(d)))))
             Next
         End If
-        Sira = 0
+        If Not Belge.PrinterSettings.IsValid Then Msg.Mesaj("Yazıcı Bulunamadı ...", True) : Exit Sub
         Using Onizleme As New PrintPreviewDialog
             Onizleme.Document = Belge
             Onizleme.ShowDialog(Me)

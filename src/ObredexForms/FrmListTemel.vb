@@ -47,7 +47,7 @@ Public Class FrmListTemel
             Using Baglan As New SqlConnection(Islemler.Command.Connection.ConnectionString)
                 Baglan.Open()
                 Dim cmd As New SqlCommand(Sorgu, Baglan)
-                cmd.Parameters.AddWithValue("@Arama", Replace(txtAra.Text.Trim, "*", "%"))
+                cmd.Parameters.AddWithValue("@Arama", txtAra.Text.Trim.Replace("*", "%"))
                 Parametre(cmd)
                 Dim tablo As New DataTable
                 Dim da As New SqlDataAdapter(cmd)

@@ -174,7 +174,7 @@ Namespace rObredex.Data.Eta.Manage
                         ' Cash codes of the old lines are collected before the lines are deleted,
                         ' so those balances are recomputed at the end even if the new lines no
                         ' longer use those codes.
-                        Command.CommandText = "select KASHARKASKOD from KASAHAR WHERE KASHARREFNO='" & KasnFisRefNo & "' group by KASHARKASKOD"
+                        Command.CommandText = "select KASHARKASKOD from KASAHAR WHERE KASHARREFNO IN ('" & KasnFisRefNo & "','" & KasKarRefNo & "') group by KASHARKASKOD"
                         da.SelectCommand = Command
                         da.Fill(Dt_KasaHar)
                         ' False skips the per-card recompute here, because all collected codes are
@@ -280,6 +280,9 @@ Namespace rObredex.Data.Eta.Manage
                             ' The reference returned by the ledger insert replaces the reserved
                             ' one and is what the header stores.
                             VarsMuhRefNo = ManageMuhasebe.InsertMuhasebeFis(A_MuhFis).Item(0).RefNo
+                        Else
+                            ' No ledger line: the reserved ledger ref is not kept (it would name the next voucher's).
+                            VarsMuhRefNo = 0 : _KasFis.KASFISMUHREFNO = 0
                         End If
                     End If
 
@@ -324,6 +327,8 @@ Namespace rObredex.Data.Eta.Manage
                     ' The lines go in after the header and take the ledger reference already set
                     ' on the voucher object.
                     InsertKasaHareket(_KasFis)
+                    ' A transfer also writes its counter voucher under the reserved counter ref.
+                    If VarsayılanKarsıDevir = 1 Then KarsiFisYaz(KasnFisRefNo, KasKarRefNo)
                     ' Customer vouchers are generated only when no counter voucher is used and at
                     ' least one line counted a customer code.
                     If VarsCariCommit = 1 And VarsCariFisTip <> 0 And g_CariHarCount > 0 And VarsayılanKarsıDevir <> 1 Then
@@ -344,7 +349,7 @@ Namespace rObredex.Data.Eta.Manage
 
                     ' These codes are appended to the ones collected before the delete, so a code
                     ' can appear twice and be recomputed twice.
-                    Command.CommandText = "select KASHARKASKOD from KASAHAR WHERE KASHARREFNO='" & KasnFisRefNo & "' GROUP BY KASHARKASKOD"
+                    Command.CommandText = "select KASHARKASKOD from KASAHAR WHERE KASHARREFNO IN ('" & KasnFisRefNo & "','" & KasKarRefNo & "') GROUP BY KASHARKASKOD"
                     da.SelectCommand = Command
                     da.Fill(Dt_KasaHar)
 
@@ -436,6 +441,28 @@ Namespace rObredex.Data.Eta.Manage
             Catch ex As Exception
                 Throw ex
             End Try
+        End Sub
+
+        ''' <summary>
+        ''' Copies a transfer voucher (header and lines) to its counter ref: cash box and counter box
+        ''' swapped, debit and credit swapped, each voucher naming the other as its counter ref.
+        ''' </summary>
+        Private Sub KarsiFisYaz(RefNo As Integer, KarRefNo As Integer)
+            For Each Onek In {"KASFIS", "KASHAR"}
+                Dim Tablo = If(Onek = "KASFIS", "KASAFIS", "KASAHAR")
+                Dim Kolonlar As New List(Of String)
+                Command.CommandText = "SELECT * FROM " & Tablo & " WHERE 0=1"
+                Using Oku = Command.ExecuteReader
+                    For i = 0 To Oku.FieldCount - 1 : Kolonlar.Add(Oku.GetName(i)) : Next
+                End Using
+                Dim Degis As New Dictionary(Of String, String) From {{"REFNO", "@P1"}, {"KARREFNO", "@P0"}, {"MUHREFNO", "0"},
+                    {"GCFLAG", "3-" & Onek & "GCFLAG"}, {"KASKOD", Onek & "KASKARSIKOD"}, {"KASKARSIKOD", Onek & "KASKOD"}, {"KASADI", Onek & "KASKARSIADI"},
+                    {"KASKARSIADI", Onek & "KASADI"}, {"BORCTOP", Onek & "ALACAKTOP"}, {"ALACAKTOP", Onek & "BORCTOP"},
+                    {"DOVBORCTOP", Onek & "DOVALACAKTOP"}, {"DOVALACAKTOP", Onek & "DOVBORCTOP"}}
+                ExecuteTextParams("INSERT INTO " & Tablo & "(" & String.Join(",", Kolonlar) & ") SELECT " &
+                    String.Join(",", Kolonlar.Select(Function(k) If(Degis.ContainsKey(k.Substring(6)), Degis(k.Substring(6)), k))) &
+                    " FROM " & Tablo & " WHERE " & Onek & "REFNO=@P0", RefNo, KarRefNo)
+            Next
         End Sub
 
         Private Sub ExecuteTextParams(Sql As String, ParamArray Values() As Object)
