@@ -741,9 +741,9 @@ Partial Public Class FrmKasaFis
                 Manage = New JalbeRex.rObredex.Data.Eta.Manage.ManageKasa(SelectCmd, MasterName, KulKod)
                 Result = Manage.InsertKasaFis(KasaGrup)
 
-                ' The commit comes only after InsertKasaFis returns. Any exception it throws lands
-                ' in the inner Catch, which rolls the whole voucher back.
-                Tran.Commit()
+                ' The commit comes only after InsertKasaFis returns a result. Any exception it throws
+                ' lands in the inner Catch, which rolls the whole voucher back, as does no result.
+                If Result IsNot Nothing Then Tran.Commit() Else Tran.Rollback()
 
                 ' The assigned numbers are written back into the form. Because the reference
                 ' number is now non-zero, a second save on this form is treated as a change. It

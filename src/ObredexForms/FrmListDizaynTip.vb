@@ -48,9 +48,33 @@ Public Class FrmListDizaynTip
                 Yazilacak.Add(String.Join(" ", Satir.ItemArray.Select(Function(d) Sutun(Yazi(d)))))
             Next
         End If
-        If Not Belge.PrinterSettings.IsValid Then Msg.Mesaj("Yazıcı Bulunamadı ...", True) : Exit Sub
+        If Not Belge.PrinterSettings.IsValid Then Onizle() : Exit Sub
         Using Onizleme As New PrintPreviewDialog
             Onizleme.Document = Belge
+            Onizleme.ShowDialog(Me)
+        End Using
+    End Sub
+
+    ''' <summary>
+    ''' Stand-in for the printer's preview when the host has no printer installed: the pages are drawn
+    ''' as A4 images (hundredths of an inch) and shown in a window of their own.
+    ''' </summary>
+    Private Sub Onizle()
+        Dim Sayfalar As New FlowLayoutPanel With {.Dock = DockStyle.Fill, .AutoScroll = True, .BackColor = Color.Gray}
+        Sira = 0
+        Do
+            Dim Resim As New Bitmap(827, 1169)
+            Dim Sayfa As PrintPageEventArgs
+            Using g = Graphics.FromImage(Resim)
+                g.Clear(Color.White)
+                Sayfa = New PrintPageEventArgs(g, New Rectangle(100, 100, 627, 969), New Rectangle(0, 0, 827, 1169), Nothing)
+                Belge_PrintPage(Belge, Sayfa)
+            End Using
+            Sayfalar.Controls.Add(New PictureBox With {.Image = Resim, .SizeMode = PictureBoxSizeMode.AutoSize})
+            If Not Sayfa.HasMorePages Then Exit Do
+        Loop
+        Using Onizleme As New Form With {.Text = "Baskı Önizleme", .Size = New Size(900, 700), .StartPosition = FormStartPosition.CenterParent}
+            Onizleme.Controls.Add(Sayfalar)
             Onizleme.ShowDialog(Me)
         End Using
     End Sub

@@ -321,11 +321,13 @@ Public Class KasaFisTests
         End Using
     End Sub
 
-    ''' <summary>The design's text is checked; the preview itself needs a printer (without one the dialog says so).</summary>
+    ''' <summary>The design's text is checked, and its page shown in the preview (no printer here: drawn as images).</summary>
     <Fact>
     Public Sub V6_Yazdir_DizaynOnizleme()
         Dim Dz As Form = Nothing
-        Using E As New Ekran(Function(x) TypeOf x Is ObredexForms.FrmListDizaynTip AndAlso Sec("DZYNO", "1")(x) AndAlso Tut(Dz, x), Oku(Of PrintPreviewDialog)(Sub(d) d.Close()))
+        Dim Sayfa = 0
+        Using E As New Ekran(Function(x) TypeOf x Is ObredexForms.FrmListDizaynTip AndAlso Sec("DZYNO", "1")(x) AndAlso Tut(Dz, x),
+                             Function(x) x.Text = "Baskı Önizleme" AndAlso Oku(Of Form)(Sub(d) Sayfa = Kontroller(d).OfType(Of PictureBox).Count)(x))
             Dim C = Cari()
             Dim f = Tahsilat(Kasa(), C, 6D)
             f.btnYazdir.PerformClick()
@@ -333,6 +335,7 @@ Public Class KasaFisTests
             Assert.Equal("Kasa Fişi - " & f.txtkasfisrefno.Text, Satirlar(0))
             Assert.Contains(Satirlar, Function(s) s.Contains(C))
             Assert.Equal(DialogResult.OK, Dz.DialogResult)
+            Assert.Equal(1, Sayfa)
             Ekran.Kapat()
         End Using
     End Sub
@@ -603,6 +606,21 @@ Public Class KasaFisTests
             Dene(Virman(Kasa(), Kasa(1, 1), 1D, Today.AddDays(-1)), "Bu Tarihte İşlem Görmez")
             Dene(Virman(Kasa(), Kasa(), 1D, #6/14/2001#), "Kapalı Bir Döneme Ait")
             Assert.Equal(Once, Sayi("SELECT COUNT(*) FROM KASAFIS"))
+            Ekran.Kapat()
+        End Using
+    End Sub
+
+    ''' <summary>A save that ManageKasa refuses (the card's ledger account is gone) leaves the stored voucher as it was.</summary>
+    <Fact>
+    Public Sub Kaydet_SonucYoksa_KayitliFisKorunur()
+        Using E As New Ekran
+            Dim K = Kasa()
+            Dim f = Tahsilat(K, Cari(), 7D)
+            Sunucu.Deger("UPDATE KASAKART SET KASMUHKODU='999 " & K & "' WHERE KASKOD='" & K & "'")
+            f.btnKaydet.PerformClick()
+            Assert.Contains(E.Mesajlar, Function(m) m.Contains("Oluşturulamadı"))
+            Assert.Equal(1D, Sayi("SELECT COUNT(*) FROM KASAHAR WHERE KASHARREFNO=" & f.txtkasfisrefno.Text))
+            Assert.Equal(7D, Bakiye(K))
             Ekran.Kapat()
         End Using
     End Sub
