@@ -83,9 +83,9 @@ Public Class FrmImports
     End Sub
 
     Private Function Bos(Satir As Integer, Alanlar As List(Of String)) As Boolean
-        For Each Alan In Alanlar
-            If Alan Is Nothing Then Continue For
-            Dim Deger As String = If(View.GetRowCellValue(Satir, Alan), "").ToString.Trim
+        For Each Saha In Alanlar
+            If Saha Is Nothing Then Continue For
+            Dim Deger As String = If(View.GetRowCellValue(Satir, Saha), "").ToString.Trim
             If Deger <> "" AndAlso Not (IsNumeric(Deger) AndAlso CDec(Deger) = 0) Then Return False
         Next
         Return True

@@ -3,11 +3,11 @@ Imports DevExpress.XtraEditors
 Imports DevExpress.XtraGrid.Columns
 Imports DevExpress.XtraGrid.Views.Grid
 
-''' <summary>Layout and data helpers shared by the ledger forms.</summary>
-Friend Module Yerlesim
+''' <summary>Layout and data helpers shared by the customer and ledger forms.</summary>
+Public Module Yerlesim
 
     ''' <summary>Adds a caption and a text box at a column/row of the panel and returns the box.</summary>
-    Friend Function Alan(Panel As Control, Baslik As String, Sutun As Integer, Satir As Integer, Optional Kutu As TextEdit = Nothing, Optional Genislik As Integer = 180) As TextEdit
+    Public Function Alan(Panel As Control, Baslik As String, Sutun As Integer, Satir As Integer, Optional Kutu As TextEdit = Nothing, Optional Genislik As Integer = 180) As TextEdit
         Dim x = 10 + Sutun * 330, y = 10 + Satir * 28
         If Kutu Is Nothing Then Kutu = New TextEdit
         Panel.Controls.Add(New LabelControl With {.Text = Baslik, .Location = New Point(x, y + 3)})
@@ -17,7 +17,7 @@ Friend Module Yerlesim
         Return Kutu
     End Function
 
-    Friend Sub Kolon(View As GridView, FieldName As String, Caption As String, Width As Integer, Optional Bicim As String = "")
+    Public Sub Kolon(View As GridView, FieldName As String, Caption As String, Width As Integer, Optional Bicim As String = "")
         Dim Col As New GridColumn With {.FieldName = FieldName, .Caption = Caption, .Visible = True, .VisibleIndex = View.Columns.Count, .Width = Width}
         If Bicim <> "" Then
             Col.DisplayFormat.FormatType = If(Bicim.StartsWith("n"), DevExpress.Utils.FormatType.Numeric, DevExpress.Utils.FormatType.DateTime)
@@ -27,7 +27,7 @@ Friend Module Yerlesim
     End Sub
 
     ''' <summary>Runs a SELECT on a new connection; parameters come as name, value pairs.</summary>
-    Friend Function Getir(Sql As String, ParamArray Prm() As Object) As DataTable
+    Public Function Getir(Sql As String, ParamArray Prm() As Object) As DataTable
         Using Baglan As New SqlConnection(Islemler.Command.Connection.ConnectionString)
             Dim Cmd As New SqlCommand(Sql, Baglan)
             For i = 0 To Prm.Length - 2 Step 2
@@ -41,7 +41,7 @@ Friend Module Yerlesim
     End Function
 
     ''' <summary>Runs the statements in one transaction with the same parameters.</summary>
-    Friend Sub Yaz(Sqls As String(), ParamArray Prm() As Object)
+    Public Sub Yaz(Sqls As String(), ParamArray Prm() As Object)
         Using Baglan As New SqlConnection(Islemler.Command.Connection.ConnectionString)
             Baglan.Open()
             Dim Tran = Baglan.BeginTransaction
