@@ -6,4 +6,4 @@ cd "$(dirname "$0")"
 export MONO_IOMAP=all
 dotnet build JalbeRex.sln -nologo -v q
 out=tests/JalbeRex.Tests/bin/Debug/net48
-xvfb-run -a -s "-screen 0 1600x1000x24" mono "$out/xunit.console.exe" "$out/JalbeRex.Tests.dll" -noappdomain -parallel none
+timeout 1800 xvfb-run -a -s "-screen 0 1600x1000x24" mono "$out/xunit.console.exe" "$out/JalbeRex.Tests.dll" -noappdomain -parallel none
