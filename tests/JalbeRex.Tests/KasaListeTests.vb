@@ -432,4 +432,25 @@ Public Class KasaListeTests
         End Try
     End Sub
 
+    ''' <summary>The user's grid layout is saved when the form closes and restored when it opens again.</summary>
+    <Fact>
+    Public Sub Defter_IzgaraDuzeniKapanistaSaklanirAcilistaGelir()
+        Try
+            Dim D As New FrmKasaDefteri
+            D.Show()
+            Ekran.Bekle()
+            Dim Kolon = D.GridViewKasaDefter.Columns(1)
+            Kolon.Width = 173
+            D.GridViewKasaDefter.Columns(2).Visible = False
+            D.Close()
+            D = New FrmKasaDefteri
+            D.Show()
+            Ekran.Bekle()
+            Assert.Equal(173, D.GridViewKasaDefter.Columns(Kolon.FieldName).Width)
+            Assert.False(D.GridViewKasaDefter.Columns(2).Visible)
+        Finally
+            Ekran.Kapat()
+        End Try
+    End Sub
+
 End Class
