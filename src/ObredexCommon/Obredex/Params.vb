@@ -1,4 +1,3 @@
-Imports ObredexCommon.Obredex.SQL
 
 Namespace Obredex.Params
     Public NotInheritable Class Controls
@@ -9,8 +8,8 @@ Namespace Obredex.Params
         ''' </summary>
         Public Shared Function DonemKontrol(tarih As Object, modul As Enums.Moduller) As Boolean
             Dim Tar As Date = If(tarih Is Nothing OrElse IsDBNull(tarih) OrElse tarih.ToString.Trim = "", Today, CDate(tarih)).Date
-            Dim Dt = Sorgu.Tablo(Islemler.Command, "SELECT DONEMBASTAR, DONEMBITTAR, DONEMKAPALI FROM DONEM WHERE DONEMMODUL=@MODUL",
-                                 "@MODUL", CInt(modul))
+            Dim Dt = Tablo(Islemler.Command, "SELECT DONEMBASTAR, DONEMBITTAR, DONEMKAPALI FROM DONEM WHERE DONEMMODUL=@E0",
+                           CInt(modul))
             Dim Kapsayan = Dt.Rows.Cast(Of DataRow).Where(Function(r) CDate(r(0)).Date <= Tar AndAlso Tar <= CDate(r(1)).Date).ToList
             Dim Mesaj As String = ""
             If Kapsayan.Count = 0 Then
@@ -44,7 +43,7 @@ Namespace Obredex.Params
         Public Shared ReadOnly Property Kasa As KasaParametre
             Get
                 If _Kasa Is Nothing Then
-                    Dim Dt = Sorgu.Tablo(Islemler.Command, "SELECT * FROM KASAPARAM")
+                    Dim Dt = Tablo(Islemler.Command, "SELECT * FROM KASAPARAM")
                     Dim P As New KasaParametre
                     If Dt.Rows.Count > 0 Then
                         Dim r = Dt.Rows(0)

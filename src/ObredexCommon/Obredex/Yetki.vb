@@ -1,5 +1,4 @@
 Imports System.Data.SqlClient
-Imports ObredexCommon.Obredex.SQL
 
 Namespace Obredex.Yetki
     ''' <summary>
@@ -26,7 +25,7 @@ Namespace Obredex.Yetki
 
         Private Function Var(modul As Integer, no As Integer, ad As String, mesajGoster As Boolean) As Boolean
             If Haklar Is Nothing Then
-                Dim Dt = Sorgu.Tablo(Cmd, "SELECT YETKIMODUL, YETKINO FROM YETKI WHERE YETKIKOD=@YETKIKOD", "@YETKIKOD", YetkiKod)
+                Dim Dt = Tablo(Cmd, "SELECT YETKIMODUL, YETKINO FROM YETKI WHERE YETKIKOD=@E0", YetkiKod)
                 Haklar = New HashSet(Of String)(Dt.Rows.Cast(Of DataRow).Select(Function(r) r(0).ToString & "/" & r(1).ToString))
             End If
             If Haklar.Contains(modul & "/" & no) Then Return True

@@ -1,6 +1,6 @@
 Imports System.Data.SqlClient
 
-Namespace Obredex.Data.Eta
+Namespace Obredex.SQL
 
     ''' <summary>
     ''' Runs one statement on the caller's command with values bound to @E0, @E1, … in order. The
