@@ -212,20 +212,25 @@ Public Class KasaFisTests
             Hucre(f, 0, "KASHARBORC", 250.5D)
             Assert.Equal("Ünvan " & C, f.GridViewKasaFisHar.GetRowCellValue(0, "KASHARCARUNVAN"))
             Assert.Equal("120 " & C, f.GridViewKasaFisHar.GetRowCellValue(0, "KASHARMUHKOD"))
+            Sunucu.Deger("INSERT INTO MUHHESAP (MUHKOD,MUHADI1) VALUES ('602 " & K & "','Gelir " & K & "')")
+            Hucre(f, 1, "KASHARISTIPNO", 1) : Hucre(f, 1, "KASHARMUHKOD", "602 " & K) : Hucre(f, 1, "KASHARBORC", 100D)
             f.btnKaydet.PerformClick()
             Assert.Contains("Kayıt Başarıyla Yapıldı ...", E.Mesajlar)
             Dim Ref = f.txtkasfisrefno.Text, Car = f.txtkasfistopcarrefno.Text, Muh = f.txtkasfismuhrefno.Text
             Dim W = " FROM KASAFIS WHERE KASFISREFNO=" & Ref
-            Assert.Equal(250.5D, Sayi("SELECT KASFISBORCTOP" & W))
+            Assert.Equal(350.5D, Sayi("SELECT KASFISBORCTOP" & W))
             Assert.Equal("Hazırlayan notu", Sunucu.Deger("SELECT KASFISHAZNOT" & W))
             Assert.Equal(Car, Sunucu.Deger("SELECT KASFISTOPCARREFNO" & W).ToString)
             Assert.Equal("TAHSİLAT", Sunucu.Deger("SELECT KASHARISTIPKOD FROM KASAHAR WHERE KASHARREFNO=" & Ref))
             Assert.Equal(C, Sunucu.Deger("SELECT CARFISCARKOD FROM CARFIS WHERE CARFISTOPREFNO=" & Car))
-            Assert.Equal(250.5D, Sayi("SELECT CARHARTUTAR FROM CARHAR WHERE CARHARTOPREFNO=" & Car))
-            Assert.Equal(250.5D, Sayi("SELECT MUHHARTUTAR FROM MUHHAR WHERE MUHHARREFNO=" & Muh & " AND MUHHARBATIPI=1 AND MUHHARMUHKOD='100 " & K & "'"))
+            ' The customer who paid in is credited, as his ledger account is.
+            Assert.Equal(250.5D, Sayi("SELECT CARHARTUTAR FROM CARHAR WHERE CARHARGCFLAG=2 AND CARHARTOPREFNO=" & Car))
+            Assert.Equal(250.5D, Sayi("SELECT CARFISALACAKTOP-CARFISBORCTOP FROM CARFIS WHERE CARFISTOPREFNO=" & Car))
+            ' Both lines' cash side on the box's account.
+            Assert.Equal(350.5D, Sayi("SELECT SUM(MUHHARTUTAR) FROM MUHHAR WHERE MUHHARREFNO=" & Muh & " AND MUHHARBATIPI=1 AND MUHHARMUHKOD='100 " & K & "'"))
             Assert.Equal(250.5D, Sayi("SELECT MUHHARTUTAR FROM MUHHAR WHERE MUHHARREFNO=" & Muh & " AND MUHHARBATIPI=2 AND MUHHARMUHKOD='120 " & C & "'"))
-            Assert.Equal(250.5D, Bakiye(K))
-            Assert.True(Tutar(Tablo(f.GridControl2), 250.5D))
+            Assert.Equal(350.5D, Bakiye(K))
+            Assert.True(Tutar(Tablo(f.GridControl2), 350.5D))
             Ekran.Kapat()
         End Using
     End Sub

@@ -79,8 +79,8 @@ Public Class ManageKasaTests
         ' One customer voucher per customer, numbered from the top reference.
         Assert.True(R.CarRefNo > 0)
         Assert.Equal(2D, Sayi("SELECT COUNT(*) FROM CARFIS WHERE CARFISTOPREFNO=" & R.CarRefNo))
-        Assert.Equal(150.25D, Sayi("SELECT CARFISBORCTOP FROM CARFIS WHERE CARFISREFNO=" & R.CarRefNo & " AND CARFISCARKOD='C1" & Kod & "'"))
-        Assert.Equal(40D, Sayi("SELECT CARHARTUTAR FROM CARHAR WHERE CARHARREFNO=" & (R.CarRefNo + 1) & " AND CARHARCARKOD='C2" & Kod & "'"))
+        Assert.Equal(150.25D, Sayi("SELECT CARFISALACAKTOP FROM CARFIS WHERE CARFISREFNO=" & R.CarRefNo & " AND CARFISCARKOD='C1" & Kod & "'"))
+        Assert.Equal(40D, Sayi("SELECT CARHARTUTAR FROM CARHAR WHERE CARHARGCFLAG=1 AND CARHARREFNO=" & (R.CarRefNo + 1) & " AND CARHARCARKOD='C2" & Kod & "'"))
 
         ' Balances, log, counters and lock.
         Assert.Equal(150.25D, Sayi("SELECT KASBORC FROM KASMIZDEGER WHERE KASRAKTIP=1 AND KASKOD='" & Kod & "'"))

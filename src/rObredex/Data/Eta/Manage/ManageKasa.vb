@@ -195,6 +195,7 @@ Namespace rObredex.Data.Eta.Manage
                     If _KasFis.KASAHARLIST.Count = 0 Then
                     Else
                         Dim g_ActiveKasaKod As String = ""
+                        Dim g_ActiveKasaMuhKod As String = ""
                         For Each KasaHar As KASAHAR In _KasFis.KASAHARLIST
                             ' In a single-line If, the statement after the colon is also
                             ' conditional. Flag 1 adds to both debit totals and flag 2 to both
@@ -220,7 +221,8 @@ Namespace rObredex.Data.Eta.Manage
                                     If VarsMuhRefNo = 0 Then VarsMuhRefNo = Genel.GetEtaRefNo(4, Command) : _KasFis.KASFISMUHREFNO = VarsMuhRefNo
                                     ' The KASAKART lookup runs only when this line's cash code
                                     ' differs from the last code looked up and the line carries no
-                                    ' ledger code of its own.
+                                    ' ledger code of its own; following lines of that box take the
+                                    ' account already looked up.
                                     If KasaHar.KASHARKASKOD <> g_ActiveKasaKod And KasaHar.KASHARKASMUHKOD = "" Then
                                         g_ActiveKasaKod = KasaHar.KASHARKASKOD
                                         Command.CommandText = "DECLARE @MUHKOD AS VARCHAR(40)" & vbCrLf &
@@ -234,10 +236,13 @@ Namespace rObredex.Data.Eta.Manage
                                         Finally
                                             Command.Parameters.RemoveAt("@KASKOD")
                                         End Try
+                                        g_ActiveKasaMuhKod = KasaHar.KASHARKASMUHKOD
                                         ' If the ledger code is rejected, the function returns
                                         ' Nothing at once. Vouchers already handled in this call
                                         ' stay written, and the rest of the list is not processed.
                                         If Control.Muhasebe(KasaHar.KASHARKASMUHKOD) Then Else Exit Function
+                                    ElseIf KasaHar.KASHARKASMUHKOD = "" Then
+                                        KasaHar.KASHARKASMUHKOD = g_ActiveKasaMuhKod
                                     End If
                                     Dim BelgeTurNo = ManageMuhasebe.BelgeTur(KasaHar.KASHARISTIPNO, ModelFisTip_KasaGenel.KASGENFTNO, 38)
                                     'Muhasebe Kasa İşlemi
@@ -724,7 +729,7 @@ Namespace rObredex.Data.Eta.Manage
                 "[KASHARKAYNAK],0 [KASHARKARREFNO],0 [KASHARMUHREFNO], [KASHARCARKOD], [KASHARCARUNVAN]," & vbCrLf &
                 "'' [KASHARCARKARSIKOD],'' [KASHARCARKARSIUNVAN],ROW_NUMBER() OVER(PARTITION BY HAREKET.CARKOD ORDER BY HAREKET.CARKOD) [KASHARSIRANO], [KASHARISTIPNO]," & vbCrLf &
                 "[KASHARISTIPKOD], [KASHAREVRAKNO], [KASHARACIKLAMA]," & vbCrLf &
-                "[KASHARGCFLAG], [KASHARTUTAR], [KASHARDOVKOD], [KASHARDOVTUR], " & vbCrLf &
+                "CASE WHEN [KASHARGCFLAG]=1 THEN 2 ELSE 1 END [KASHARGCFLAG], [KASHARTUTAR], [KASHARDOVKOD], [KASHARDOVTUR], " & vbCrLf &
                 "[KASHARDOVTUTAR], [KASHARVADETAR],'' [KASHARVALORTAR], [KASHAROZKOD]," & vbCrLf &
                 "0 [KASHARCSKENDI],1 [KASHARODENDI], [KASHARACIKLAMA1], [KASHARACIKLAMA2]," & vbCrLf &
                 "[KASHARACIKLAMA3], [KASHARMUHKOD], [KASHARMASMER],0 [KASHARIADEFLAG]," & vbCrLf &
@@ -754,10 +759,10 @@ Namespace rObredex.Data.Eta.Manage
                 "[KASFISACIKLAMA1], [KASFISACIKLAMA2], [KASFISACIKLAMA3]," & vbCrLf &
                 " CASE WHEN @EVRNO=0 THEN '' ELSE ISNULL((SELECT EVRONTAKI + REPLICATE('0' ,EVRHANEBOY-LEN(EVRNO+SS.SIRANO)) + CAST(EVRNO +SS.SIRANO AS VARCHAR) FROM " & SirketName & "..EVRAKNO WHERE EVRNOMODUL=2 AND EVRSIRANO=@CAREVRNO),'') END [KASFISEVRAKNO1], " & vbCrLf &
                 "[KASFISEVRAKNO1], [KASFISEVRAKNO3], [KASFISDOVTAR]," & vbCrLf &
-                "ISNULL((SELECT SUM(KASHARTUTAR) FROM " & SirketName & "..KASAHAR FF WHERE KASHARREFNO=@KASREFNO AND FF.KASHARCARKOD=SS.CARKOD AND FF.KASHARGCFLAG=1 ),0) [KASFISBORCTOP]," & vbCrLf &
-                "ISNULL((SELECT SUM(KASHARTUTAR) FROM " & SirketName & "..KASAHAR FF WHERE KASHARREFNO=@KASREFNO AND FF.KASHARCARKOD=SS.CARKOD AND FF.KASHARGCFLAG=2 ),0) [KASFISALACAKTOP]," & vbCrLf &
-                "ISNULL((SELECT SUM(KASHARDOVTUTAR) FROM " & SirketName & "..KASAHAR FF WHERE KASHARREFNO=@KASREFNO AND FF.KASHARCARKOD=SS.CARKOD AND FF.KASHARGCFLAG=1 ),0) [KASFISDOVBORCTOP], " & vbCrLf &
-                "ISNULL((SELECT SUM(KASHARDOVTUTAR) FROM " & SirketName & "..KASAHAR FF WHERE KASHARREFNO=@KASREFNO AND FF.KASHARCARKOD=SS.CARKOD AND FF.KASHARGCFLAG=2 ),0) [KASFISDOVALACAKTOP], " & vbCrLf &
+                "ISNULL((SELECT SUM(KASHARTUTAR) FROM " & SirketName & "..KASAHAR FF WHERE KASHARREFNO=@KASREFNO AND FF.KASHARCARKOD=SS.CARKOD AND FF.KASHARGCFLAG=2 ),0) [KASFISBORCTOP]," & vbCrLf &
+                "ISNULL((SELECT SUM(KASHARTUTAR) FROM " & SirketName & "..KASAHAR FF WHERE KASHARREFNO=@KASREFNO AND FF.KASHARCARKOD=SS.CARKOD AND FF.KASHARGCFLAG=1 ),0) [KASFISALACAKTOP]," & vbCrLf &
+                "ISNULL((SELECT SUM(KASHARDOVTUTAR) FROM " & SirketName & "..KASAHAR FF WHERE KASHARREFNO=@KASREFNO AND FF.KASHARCARKOD=SS.CARKOD AND FF.KASHARGCFLAG=2 ),0) [KASFISDOVBORCTOP], " & vbCrLf &
+                "ISNULL((SELECT SUM(KASHARDOVTUTAR) FROM " & SirketName & "..KASAHAR FF WHERE KASHARREFNO=@KASREFNO AND FF.KASHARCARKOD=SS.CARKOD AND FF.KASHARGCFLAG=1 ),0) [KASFISDOVALACAKTOP], " & vbCrLf &
                 "[KASFISHAZKOD], [KASFISHAZTAR], [KASFISHAZNOT], [KASFISKONTKOD], [KASFISKONTTAR],[KASFISKONTNOT], [KASFISONAYKOD], [KASFISONAYTAR], [KASFISONAYNOT]," & vbCrLf &
                 "[KASFISMASMER],@CARREFNO [KASFISTOPREFNO], [KASFISSEVNO], [KASFISISYKOD], [KASFISDOVKOD]," & vbCrLf &
                 "[KASFISDOVTUR], [KASFISDOVKUR], [KASFISKARTDOVTOP], [KASFISTRNTAR], [KASFISTRNREFNO], [KASFISTRNTIPI] FROM (" & vbCrLf &
