@@ -21,6 +21,8 @@ Public Class FrmImports
 
     Public Sub New(_View As GridView, _Modul As Moduller)
         View = _View
+        ' Owned by the form whose grid it fills: it stays in front of it and takes input while that form is modal.
+        Owner = View.GridControl.FindForm()
         Text = "Dışarıdan Al"
         ClientSize = New Size(480, 110)
         StartPosition = FormStartPosition.CenterScreen

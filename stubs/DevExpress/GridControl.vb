@@ -96,7 +96,32 @@ Namespace DevExpress.XtraGrid
             AllowUserToOrderColumns = True
             BackgroundColor = SystemColors.Window : BorderStyle = BorderStyle.None
             RowHeadersWidth = 30
+            AddHandler HorizontalScrollBar.Scroll, AddressOf Kaydir
         End Sub
+
+        ' Mono's grid draws from its first column (first_col_index, a display index), which it picks from the scroll
+        ' value counting hidden columns too, so the last columns could not be reached: here it is the first visible
+        ' column at or past the value.
+        Private Shared ReadOnly IlkKolon As Reflection.FieldInfo = GetType(DataGridView).GetField("first_col_index", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+
+        Private Sub Kaydir(sender As Object, e As ScrollEventArgs)
+            Dim sira = Columns.Cast(Of DataGridViewColumn)().Where(Function(k) k.Visible).OrderBy(Function(k) k.DisplayIndex).ToList()
+            If IlkKolon Is Nothing OrElse sira.Count = 0 Then Return
+            Dim sol = 0, i = 0
+            Do While i < sira.Count - 1 AndAlso sol < e.NewValue
+                sol += sira(i).Width : i += 1
+            Loop
+            IlkKolon.SetValue(Me, sira(i).DisplayIndex)
+            Invalidate()
+            OnScroll(e)
+        End Sub
+
+        ' Width of the visible columns scrolled off to the left.
+        Friend Function Kaydirma() As Integer
+            If IlkKolon Is Nothing Then Return HorizontalScrollingOffset
+            Dim ilk = CInt(IlkKolon.GetValue(Me))
+            Return Columns.Cast(Of DataGridViewColumn)().Where(Function(k) k.Visible AndAlso k.DisplayIndex < ilk).Sum(Function(k) k.Width)
+        End Function
 
         Private ReadOnly Property V As GridView
             Get

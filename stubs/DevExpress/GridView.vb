@@ -180,7 +180,7 @@ Namespace DevExpress.XtraGrid.Views.Grid
         Friend dv As DataView
         Private kuruluyor As Boolean, sonSayi As Integer = -1, sonOdak As Integer = -2, sonSatir As DataRow
         Private _odakKolon As GridColumn, _ind As Integer = -1, _colH As Integer, _rowH As Integer
-        Private ed As BaseEdit, edSatir As Integer, edKolon As GridColumn, edYaz As Boolean
+        Private ed As BaseEdit, edSatir As Integer, edKolon As GridColumn, edYaz As Boolean, edDegisti As Boolean
         Private ReadOnly kutular As New List(Of TextBox)
         Public ReadOnly Property Columns As GridColumnCollection
         Public ReadOnly Property OptionsBehavior As New GridOptionsBehavior
@@ -394,10 +394,16 @@ Namespace DevExpress.XtraGrid.Views.Grid
             RaiseEvent ColumnPositionChanged(Me, EventArgs.Empty)
         End Sub
 
+        ' Each visible column as wide as its caption and the widest of its displayed cell texts.
         Public Sub BestFitColumns()
             If g Is Nothing Then Return
+            Dim baslikYazi = If(g.ColumnHeadersDefaultCellStyle.Font, g.Font), hucreYazi = If(g.DefaultCellStyle.Font, g.Font)
             For Each c In VisibleColumns
-                If c.Kolon IsNot Nothing Then c.GenislikAl(Math.Min(c.Kolon.GetPreferredWidth(DataGridViewAutoSizeColumnMode.AllCells, True) + 4, 400))
+                Dim w = TextRenderer.MeasureText(c.Baslik, baslikYazi).Width
+                For i = 0 To RowCount - 1
+                    w = Math.Max(w, TextRenderer.MeasureText(Metin(c, GetRowCellValue(i, c)), hucreYazi).Width)
+                Next
+                c.GenislikAl(w + 12)
             Next
             Sutunlar()
         End Sub
@@ -622,7 +628,7 @@ Namespace DevExpress.XtraGrid.Views.Grid
 
         ' Left edge and width of a column on screen (DataGridView client coordinates).
         Private Function SutunAlan(c As GridColumn) As Rectangle
-            Dim x = If(g.RowHeadersVisible, g.RowHeadersWidth, 0) - g.HorizontalScrollingOffset
+            Dim x = If(g.RowHeadersVisible, g.RowHeadersWidth, 0) - g.Kaydirma()
             For Each dc In g.Columns.Cast(Of DataGridViewColumn)().Where(Function(k) k.Visible).OrderBy(Function(k) k.DisplayIndex)
                 If dc Is c.Kolon Then Return New Rectangle(x, 0, dc.Width, 0)
                 x += dc.Width
@@ -748,13 +754,14 @@ Namespace DevExpress.XtraGrid.Views.Grid
             Dim deger = GetRowCellValue(r, c)
             If IsDBNull(deger) Then deger = Nothing
             If c.ColumnEdit Is Nothing AndAlso TypeOf deger Is Date Then deger = Metin(c, deger)
-            edYaz = True : yeni.EditValue = deger : edYaz = False
+            edYaz = True : yeni.EditValue = deger : edYaz = False : edDegisti = False
             g.CurrentCell = g(c.Kolon.Index, r)
             yeni.Bounds = g.GetCellDisplayRectangle(c.Kolon.Index, r, False)
             ed = yeni : edSatir = r : edKolon = c
             g.Controls.Add(yeni)
             AddHandler yeni.KeyDown, AddressOf EditorTus
             AddHandler yeni.Leave, AddressOf EditorAyrildi
+            AddHandler yeni.EditValueChanged, AddressOf EditorDegisti
             Dim o As Object = yeni
             o.Focus()
             RaiseEvent ShownEditor(Me, EventArgs.Empty)
@@ -774,24 +781,31 @@ Namespace DevExpress.XtraGrid.Views.Grid
             ed = Nothing
             RemoveHandler e.KeyDown, AddressOf EditorTus
             RemoveHandler e.Leave, AddressOf EditorAyrildi
+            RemoveHandler e.EditValueChanged, AddressOf EditorDegisti
             Dim odakta = e.ContainsFocus
-            If kaydet Then Yaz(edSatir, edKolon, e.EditValue)
+            If kaydet AndAlso edDegisti Then Yaz(edSatir, edKolon, e.EditValue)
             g.Controls.Remove(e)
             If odakta Then g.Focus()
             If g.IsHandleCreated Then g.BeginInvoke(New Action(AddressOf e.Dispose)) Else e.Dispose()
         End Sub
 
-        ' Posts an editor's value when it differs from the cell's.
+        ' Posts the value the user typed when it differs from the cell's; a value that the column can't hold is
+        ' refused and the cell keeps its own.
         Private Sub Yaz(r As Integer, c As GridColumn, v As Object)
+            If dv Is Nothing OrElse Not dv.Table.Columns.Contains(c.FieldName) Then Return
+            Dim dc = dv.Table.Columns(c.FieldName), yeni = Donustur(dc, v)
+            If Not IsDBNull(yeni) AndAlso dc.DataType IsNot GetType(String) AndAlso Not dc.DataType.IsInstanceOfType(yeni) Then Return
             If r >= RowCount Then
                 If v Is Nothing OrElse Convert.ToString(v) = "" Then Return
-                SetRowCellValue(GridControl.NewItemRowHandle, c, v) : Return
+                SetRowCellValue(GridControl.NewItemRowHandle, c, yeni) : Return
             End If
             Dim dr = GetDataRow(r)
-            If dr Is Nothing OrElse Not dr.Table.Columns.Contains(c.FieldName) Then Return
-            Dim yeni = Donustur(dr.Table.Columns(c.FieldName), v), eski = dr(c.FieldName)
-            If Object.Equals(yeni, eski) Then Return
+            If dr Is Nothing OrElse Object.Equals(yeni, dr(c.FieldName)) Then Return
             SetRowCellValue(r, c, yeni)
+        End Sub
+
+        Private Sub EditorDegisti(sender As Object, e As EventArgs)
+            If Not edYaz Then edDegisti = True
         End Sub
 
         Private Sub EditorAyrildi(sender As Object, e As EventArgs)

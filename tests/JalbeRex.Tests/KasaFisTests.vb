@@ -480,7 +480,10 @@ Public Class KasaFisTests
             Hucre(f, 0, "KASHARACIKLAMA", "a")
             Hucre(f, 1, "KASHARACIKLAMA", "b")
             v.FocusedRowHandle = 1
+            v.FocusedColumn = v.Columns("KASHARACIKLAMA")
+            v.ShowEditor()
             f.btnSatirEkle.PerformClick()
+            ' The open, unchanged editor leaves the inserted row blank.
             Assert.Equal({"a", "", "b"}, {Ac(0), Ac(1), Ac(2)})
             f.btnSatırSil.PerformClick()
             Assert.Equal("b", Ac(1))
@@ -491,6 +494,7 @@ Public Class KasaFisTests
             f.btnKopyala.PerformClick()
             Assert.Equal({"a", "b", "b"}, {Ac(0), Ac(1), Ac(2)})
             f.btnOtoGenislik.PerformClick()
+            Assert.All(v.VisibleColumns, Sub(c) Assert.True(c.Width >= TextRenderer.MeasureText(c.Caption, v.GridControl.Font).Width, c.Caption))
             f.btnKolonSecimi.PerformClick()
             Assert.Contains(Application.OpenForms.Cast(Of Form), Function(x) x.Text = "Sütun Seçimi")
             f.btnDisaVer.PerformClick()

@@ -45,6 +45,7 @@ Namespace Obredex.Views
 
         ''' <summary>Swaps the focused row's values with row h and focuses row h.</summary>
         Private Sub Degistir(h As Integer)
+            View.CloseEditor()
             Dim f = View.FocusedRowHandle
             If f < 0 OrElse h < 0 OrElse h >= View.DataRowCount Then Exit Sub
             Dim A = View.GetDataRow(f), B = View.GetDataRow(h)
@@ -57,6 +58,7 @@ Namespace Obredex.Views
 
         ''' <summary>Inserts a blank row above the focused row (at the end when no row is focused).</summary>
         Public Shared Sub ArayaSatir(view As GridView)
+            view.CloseEditor()
             Dim f = view.FocusedRowHandle
             If f < 0 Then f = view.DataRowCount
             SatirAc(view, f)
@@ -66,6 +68,7 @@ Namespace Obredex.Views
 
         ''' <summary>Inserts a copy of the focused row below it.</summary>
         Public Shared Sub CopyRow(view As GridView)
+            view.CloseEditor()
             Dim f = view.FocusedRowHandle
             If f < 0 Then Exit Sub
             SatirAc(view, f + 1).ItemArray = view.GetDataRow(f).ItemArray
