@@ -105,7 +105,7 @@ Namespace DevExpress.XtraGrid
         Private Shared ReadOnly IlkKolon As Reflection.FieldInfo = GetType(DataGridView).GetField("first_col_index", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
 
         Private Sub Kaydir(sender As Object, e As ScrollEventArgs)
-            Dim sira = Columns.Cast(Of DataGridViewColumn)().Where(Function(k) k.Visible).OrderBy(Function(k) k.DisplayIndex).ToList()
+            Dim sira = Gorunenler()
             If IlkKolon Is Nothing OrElse sira.Count = 0 Then Return
             Dim sol = 0, i = 0
             Do While i < sira.Count - 1 AndAlso sol < e.NewValue
@@ -120,7 +120,12 @@ Namespace DevExpress.XtraGrid
         Friend Function Kaydirma() As Integer
             If IlkKolon Is Nothing Then Return HorizontalScrollingOffset
             Dim ilk = CInt(IlkKolon.GetValue(Me))
-            Return Columns.Cast(Of DataGridViewColumn)().Where(Function(k) k.Visible AndAlso k.DisplayIndex < ilk).Sum(Function(k) k.Width)
+            Return Gorunenler().Where(Function(k) k.DisplayIndex < ilk).Sum(Function(k) k.Width)
+        End Function
+
+        ' The visible columns in display order.
+        Friend Function Gorunenler() As List(Of DataGridViewColumn)
+            Return Columns.Cast(Of DataGridViewColumn)().Where(Function(k) k.Visible).OrderBy(Function(k) k.DisplayIndex).ToList()
         End Function
 
         Private ReadOnly Property V As GridView

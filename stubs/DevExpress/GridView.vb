@@ -629,7 +629,7 @@ Namespace DevExpress.XtraGrid.Views.Grid
         ' Left edge and width of a column on screen (DataGridView client coordinates).
         Private Function SutunAlan(c As GridColumn) As Rectangle
             Dim x = If(g.RowHeadersVisible, g.RowHeadersWidth, 0) - g.Kaydirma()
-            For Each dc In g.Columns.Cast(Of DataGridViewColumn)().Where(Function(k) k.Visible).OrderBy(Function(k) k.DisplayIndex)
+            For Each dc In g.Gorunenler()
                 If dc Is c.Kolon Then Return New Rectangle(x, 0, dc.Width, 0)
                 x += dc.Width
             Next
