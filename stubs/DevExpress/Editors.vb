@@ -265,7 +265,8 @@ Namespace DevExpress.XtraEditors
         Protected Overrides Function Coz(t As String) As Object
             Dim d As Decimal
             If Decimal.TryParse(t, NumberStyles.Number, CultureInfo.CurrentCulture, d) Then Return d
-            Return Nothing
+            If t.Trim = "" Then Return Nothing
+            Return t
         End Function
 
         Protected Overrides Function Normalle(value As Object) As Object

@@ -128,6 +128,36 @@ Namespace DevExpress.XtraGrid
             Return Columns.Cast(Of DataGridViewColumn)().Where(Function(k) k.Visible).OrderBy(Function(k) k.DisplayIndex).ToList()
         End Function
 
+        ' Puts the columns in this order. Mono's grid doesn't shift the others when one DisplayIndex is set, so each in
+        ' turn is moved past all of them.
+        Friend Sub Sirala(sira As IEnumerable(Of DataGridViewColumn))
+            For Each k In sira
+                k.DisplayIndex = Columns.Count
+            Next
+        End Sub
+
+        ' Mono moves the current cell into view counting hidden columns too; here the first drawn column is set before it
+        ' looks, so that the current column is in view.
+        Protected Overrides Sub OnCurrentCellChanged(e As EventArgs)
+            Dim sira = Gorunenler(), d = If(CurrentCell Is Nothing, -1, sira.IndexOf(Columns(CurrentCell.ColumnIndex)))
+            If IlkKolon IsNot Nothing AndAlso d >= 0 Then
+                Dim ilk = CInt(IlkKolon.GetValue(Me)), f = sira.Where(Function(k) k.DisplayIndex < ilk).Count()
+                Dim alan = ClientSize.Width - If(RowHeadersVisible, RowHeadersWidth, 0) - If(VerticalScrollBar.Visible, VerticalScrollBar.Width, 0)
+                Dim yeni = Math.Min(f, d)
+                Do While yeni < d AndAlso sira.Skip(yeni).Take(d - yeni + 1).Sum(Function(k) k.Width) > alan
+                    yeni += 1
+                Loop
+                If yeni <> f Then
+                    IlkKolon.SetValue(Me, sira(yeni).DisplayIndex)
+                    Dim deger = Math.Min(sira.Take(yeni).Sum(Function(k) k.Width), HorizontalScrollBar.Maximum)
+                    HorizontalScrollBar.Value = deger
+                    Invalidate()
+                    OnScroll(New ScrollEventArgs(ScrollEventType.EndScroll, deger, ScrollOrientation.HorizontalScroll))
+                End If
+            End If
+            MyBase.OnCurrentCellChanged(e)
+        End Sub
+
         Private ReadOnly Property V As GridView
             Get
                 Return TryCast(gc.MainView, GridView)

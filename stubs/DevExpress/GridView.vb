@@ -318,9 +318,7 @@ Namespace DevExpress.XtraGrid.Views.Grid
                 If OptionsView.ColumnAutoWidth Then c.Kolon.FillWeight = Math.Max(c.Width, 1) Else c.Kolon.Width = Math.Max(c.Width, 5)
                 c.Kolon.SortMode = If(OptionsCustomization.AllowSort, DataGridViewColumnSortMode.Automatic, DataGridViewColumnSortMode.NotSortable)
             Next
-            For i = 0 To sira.Count - 1
-                If sira(i).Kolon IsNot Nothing AndAlso sira(i).Kolon.DataGridView IsNot Nothing Then sira(i).Kolon.DisplayIndex = i
-            Next
+            g.Sirala(sira.Concat(Columns.Where(Function(c) Not c.Visible)).Select(Function(c) c.Kolon).Where(Function(k) k IsNot Nothing AndAlso k.DataGridView Is g))
             kuruluyor = False
             FiltreKur()
             _gc.Alt.Invalidate()
@@ -844,6 +842,8 @@ Namespace DevExpress.XtraGrid.Views.Grid
                     If Not Duzenlenebilir Then Return True
                     If OptionsNavigation.EnterMoveNextColumn Then Ilerle() Else ShowEditor()
                     Return True
+                Case Keys.Tab
+                    If Duzenlenebilir Then Ilerle() : Return True
                 Case Keys.Down
                     If YeniSatirVar AndAlso FocusedRowHandle = RowCount - 1 Then AddNewRow() : Return True
                 Case Keys.Up

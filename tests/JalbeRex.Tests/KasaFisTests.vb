@@ -473,7 +473,7 @@ Public Class KasaFisTests
                                                                  x.txtDosya.Text = Cikti
                                                                  x.cmbBicim.SelectedIndex = 0
                                                                  x.btnAktar.PerformClick()
-                                                             End Sub))
+                                                             End Sub), Sec("KASFTNO", "1"))
             Dim f = Fis(1)
             Dim v = f.GridViewKasaFisHar
             Dim Ac = Function(i As Integer) v.GetRowCellValue(i, "KASHARACIKLAMA").ToString
@@ -505,6 +505,19 @@ Public Class KasaFisTests
             Al.txtDosya.Text = Dosya
             Al.btnAktar.PerformClick()
             Assert.Contains(Enumerable.Range(0, v.DataRowCount), Function(i) Ac(i) = "Dışarıdan" AndAlso CDec(v.GetRowCellValue(i, "KASHARBORC")) = 9D)
+            ' The amount editor refuses text it can't read and keeps the amount; cleared, the cell is empty.
+            Hucre(f, 0, "KASHARBORC", 2000D)
+            v.FocusedColumn = v.Columns("KASHARBORC")
+            v.ShowEditor() : v.ActiveEditor.Text = "xyz" : v.CloseEditor()
+            Assert.Equal(Of Object)(2000D, v.GetRowCellValue(0, "KASHARBORC"))
+            v.ShowEditor() : v.ActiveEditor.Text = "" : v.CloseEditor()
+            Assert.IsType(Of DBNull)(v.GetRowCellValue(0, "KASHARBORC"))
+            ' After Yeni the grid draws the visible columns in the designer's order.
+            f.btnYeni.PerformClick()
+            Ekran.Bekle()
+            Dim Izgara = v.GridControl.Controls.OfType(Of DataGridView).Single
+            Assert.Equal(v.VisibleColumns.Select(Function(c) c.Caption),
+                         Izgara.Columns.Cast(Of DataGridViewColumn).Where(Function(k) k.Visible).OrderBy(Function(k) k.DisplayIndex).Select(Function(k) k.HeaderText))
             Assert.Empty(E.Mesajlar)
             Ekran.Kapat()
         End Using
