@@ -110,11 +110,15 @@ Namespace DevExpress.XtraEditors
         End Function
 
         Protected Overridable Function Coz(t As String) As Object
-            If Properties.SayisalMaske() Then
-                Dim d As Decimal
-                If Decimal.TryParse(t, NumberStyles.Number, CultureInfo.CurrentCulture, d) Then Return d
-                If t.Trim = "" Then Return Nothing
-            End If
+            If Properties.SayisalMaske() Then Return SayiCoz(t)
+            Return t
+        End Function
+
+        ' A number typed in the culture's format; empty text is no value, other text stays text (a grid refuses it).
+        Protected Shared Function SayiCoz(t As String) As Object
+            Dim d As Decimal
+            If Decimal.TryParse(t, NumberStyles.Number, CultureInfo.CurrentCulture, d) Then Return d
+            If t.Trim = "" Then Return Nothing
             Return t
         End Function
 
@@ -263,10 +267,7 @@ Namespace DevExpress.XtraEditors
         End Property
 
         Protected Overrides Function Coz(t As String) As Object
-            Dim d As Decimal
-            If Decimal.TryParse(t, NumberStyles.Number, CultureInfo.CurrentCulture, d) Then Return d
-            If t.Trim = "" Then Return Nothing
-            Return t
+            Return SayiCoz(t)
         End Function
 
         Protected Overrides Function Normalle(value As Object) As Object

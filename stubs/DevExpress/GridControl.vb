@@ -111,16 +111,27 @@ Namespace DevExpress.XtraGrid
             Do While i < sira.Count - 1 AndAlso sol < e.NewValue
                 sol += sira(i).Width : i += 1
             Loop
-            IlkKolon.SetValue(Me, sira(i).DisplayIndex)
+            IlkYap(sira(i), e)
+        End Sub
+
+        ' Draws from this column and tells the scroll to the view (footer and filter boxes).
+        Private Sub IlkYap(k As DataGridViewColumn, e As ScrollEventArgs)
+            IlkKolon.SetValue(Me, k.DisplayIndex)
             Invalidate()
             OnScroll(e)
         End Sub
 
+        ' How many of the visible columns (in display order) are scrolled off to the left.
+        Private Function Ilk(sira As List(Of DataGridViewColumn)) As Integer
+            Dim i = CInt(IlkKolon.GetValue(Me))
+            Return sira.Where(Function(k) k.DisplayIndex < i).Count()
+        End Function
+
         ' Width of the visible columns scrolled off to the left.
         Friend Function Kaydirma() As Integer
             If IlkKolon Is Nothing Then Return HorizontalScrollingOffset
-            Dim ilk = CInt(IlkKolon.GetValue(Me))
-            Return Gorunenler().Where(Function(k) k.DisplayIndex < ilk).Sum(Function(k) k.Width)
+            Dim sira = Gorunenler()
+            Return sira.Take(Ilk(sira)).Sum(Function(k) k.Width)
         End Function
 
         ' The visible columns in display order.
@@ -141,18 +152,16 @@ Namespace DevExpress.XtraGrid
         Protected Overrides Sub OnCurrentCellChanged(e As EventArgs)
             Dim sira = Gorunenler(), d = If(CurrentCell Is Nothing, -1, sira.IndexOf(Columns(CurrentCell.ColumnIndex)))
             If IlkKolon IsNot Nothing AndAlso d >= 0 Then
-                Dim ilk = CInt(IlkKolon.GetValue(Me)), f = sira.Where(Function(k) k.DisplayIndex < ilk).Count()
+                Dim f = Ilk(sira)
                 Dim alan = ClientSize.Width - If(RowHeadersVisible, RowHeadersWidth, 0) - If(VerticalScrollBar.Visible, VerticalScrollBar.Width, 0)
                 Dim yeni = Math.Min(f, d)
                 Do While yeni < d AndAlso sira.Skip(yeni).Take(d - yeni + 1).Sum(Function(k) k.Width) > alan
                     yeni += 1
                 Loop
                 If yeni <> f Then
-                    IlkKolon.SetValue(Me, sira(yeni).DisplayIndex)
                     Dim deger = Math.Min(sira.Take(yeni).Sum(Function(k) k.Width), HorizontalScrollBar.Maximum)
                     HorizontalScrollBar.Value = deger
-                    Invalidate()
-                    OnScroll(New ScrollEventArgs(ScrollEventType.EndScroll, deger, ScrollOrientation.HorizontalScroll))
+                    IlkYap(sira(yeni), New ScrollEventArgs(ScrollEventType.EndScroll, deger, ScrollOrientation.HorizontalScroll))
                 End If
             End If
             MyBase.OnCurrentCellChanged(e)
