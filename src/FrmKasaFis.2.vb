@@ -59,6 +59,7 @@ Partial Public Class FrmKasaFis
             LabelControl13.Text = Result.Saha2
             LabelControl12.Text = Result.Saha3
         Catch ex As Exception
+            Msg.Hata(ex)
         End Try
     End Sub
 

@@ -226,6 +226,8 @@ Partial Public Class FrmKasaFis
                         ' A work flag of "0" means the desk card is closed, and it cannot take new
                         ' movements.
                         If [ReadCmd]("KASCALFLAG").ToString.Trim = "0" Then
+                            [ReadCmd].Close()
+                            If Con.State = ConnectionState.Open Then Con.Close()
                             Msg.Mesaj("Belirtmiş Olduğunuz Kasa Kartı Çalışma Durumu Kapalı ...(" & If(KasKod <> "", KasKod, txtkasfiskod.Text.Trim) & ")", True)
                             XtraTabControl1.SelectedTabPage = tabFisBilgileri
                             Exit Sub
@@ -234,6 +236,8 @@ Partial Public Class FrmKasaFis
                         ' The desk's date control is applied to KasTaribi. For an existing voucher
                         ' this is the stored date, not the date currently in the form.
                         If Control.KasaCalisma(KasTarKont, KasTaribi) = False Then
+                            [ReadCmd].Close()
+                            If Con.State = ConnectionState.Open Then Con.Close()
                             Exit Sub
                         End If
 
@@ -279,13 +283,15 @@ Partial Public Class FrmKasaFis
                             Dim KasMuhKod As String = [ReadCmd]("KASMUHKODU").ToString.Trim
 
                             If [ReadCmd]("KASCALFLAG").ToString.Trim = "0" Then
+                                [ReadCmd].Close()
+                                If Con.State = ConnectionState.Open Then Con.Close()
                                 Msg.Mesaj("Belirtmiş Olduğunuz Karşı Kasa Kartı Çalışma Durumu Kapalı ...(" & If(KasKarsiKod <> "", KasKarsiKod, txtKasFisKarKod.Text.Trim) & ")", True)
                                 XtraTabControl1.SelectedTabPage = tabFisBilgileri
                                 Exit Sub
                             End If
 
 
-                            If Control.KasaCalisma(KasTarKont, KasTaribi) = False Then Exit Sub
+                            If Control.KasaCalisma(KasTarKont, KasTaribi) = False Then [ReadCmd].Close() : Con.Close() : Exit Sub
 
                             [ReadCmd].Close()
                             ' The counter desk's ledger account goes into KASHAREKCHAR2, which the
@@ -462,7 +468,7 @@ Partial Public Class FrmKasaFis
 
             If MuhasebeFlag And Config(0).MdlMuhasebe Then
 
-                SelectCmd.CommandText = "SELECT TOP 1 MUHFTEVRAKNO FROM " & SirketName & "..MUHFISTIP WITH(NOLOCK) WHERE MUHFTNO='" & TipFis.KASFTCARFTNO & "'"
+                SelectCmd.CommandText = "SELECT TOP 1 MUHFTEVRAKNO FROM " & SirketName & "..MUHFISTIP WITH(NOLOCK) WHERE MUHFTNO='" & TipFis.KASFTMUHFTNO & "'"
                 Dim SelectCmdRead As SqlDataReader = SelectCmd.ExecuteReader
                 If SelectCmdRead.Read Then
                     SelectCmdRead.Close()

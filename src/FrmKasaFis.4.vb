@@ -274,7 +274,7 @@ Partial Public Class FrmKasaFis
 
             ' There is nothing to delete when neither the voucher reference nor the counter
             ' reference is set.
-            If (txtkasfisrefno.Text.Trim = "" Or txtkasfisrefno.Text.Trim = "0") And (txtkasfiskarsirefno.Text.Trim = "" Or txtkasfiskarsirefno.Text.Trim = "0") Then Exit Sub
+            If (txtkasfisrefno.Text.Trim = "" Or txtkasfisrefno.Text.Trim = "0") And (txtkasfiskarsirefno.Text.Trim = "" Or txtkasfiskarsirefno.Text.Trim = "0") Then Me.Baglan.Close() : Exit Sub
             Dim tr As SqlTransaction
 
             Dim kasfisrefno As String = ""
@@ -283,6 +283,7 @@ Partial Public Class FrmKasaFis
             ' Deletion is refused unless one of these fields holds the cash-voucher module code.
             If txtkasfiskaynak.Text.Trim = modullerkodu.KasaFis Or txtkasfiskarsirefno.Text.Trim = modullerkodu.KasaFis Then
             Else
+                If Me.Baglan.State = ConnectionState.Open Then Me.Baglan.Close()
                 Msg.Mesaj("Kaynak Modül Kasa Değildir " & Chr(13) + Chr(10) & "Fiş Silinemez ...", True)
                 Exit Sub
             End If
@@ -290,6 +291,7 @@ Partial Public Class FrmKasaFis
             ' An empty level counts as 0. A voucher whose level is below the current user's level
             ' cannot be deleted, so a level 2 voucher is refused for a level 3 user.
             If CInt(If(txtkasfissevno.Text.Trim = "", "0", txtkasfissevno.Text.Trim)) < Islemler.KulSevNo Then
+                If Me.Baglan.State = ConnectionState.Open Then Me.Baglan.Close()
                 Msg.Mesaj("Kullanıcı Yetki Hatası ...", True)
                 Exit Sub
             End If
@@ -299,20 +301,23 @@ Partial Public Class FrmKasaFis
                     "                    @FISAY int" & Chr(13) & Chr(10) &
                     "                    DECLARE @SONUC AS INT SET @SONUC=0" & Chr(13) & Chr(10) &
                     "                    SET @FISREFNO=@KARSIREFNO" & Chr(13) & Chr(10) &
+                    "                    SELECT @EDEFYIL=ISNULL(MAX(EDEFYIL),0) FROM " & Islemler.SirketName & "..EDEFTER" & Chr(13) & Chr(10) &
+                    "                    SELECT @EDEFAY=ISNULL(MAX(EDEFAY),0) FROM " & Islemler.SirketName & "..EDEFTER WHERE EDEFYIL=@EDEFYIL" & Chr(13) & Chr(10) &
+                    "                    SELECT @FISYIL=YEAR(KASFISTAR),@FISAY=MONTH(KASFISTAR) FROM " & Islemler.SirketName & "..KASAFIS WHERE KASFISREFNO=@FISREFNO" & Chr(13) & Chr(10) &
                     "                    IF (@EDEFYIL=0 OR @EDEFAY=0) BEGIN" & Chr(13) & Chr(10) &
                     "                    SET @SONUC=1" & Chr(13) & Chr(10) &
                     "                    END " & Chr(13) & Chr(10) &
                     "                    ELSE BEGIN" & Chr(13) & Chr(10) &
-                    "                    IF @EDEFYIL<=@FISYIL AND @EDEFAY<=@FISAY BEGIN" & Chr(13) & Chr(10) &
+                    "                    IF @FISYIL*100+@FISAY<=@EDEFYIL*100+@EDEFAY BEGIN" & Chr(13) & Chr(10) &
                     "                    SET @SONUC=0" & Chr(13) & Chr(10) &
                     "                    END " & Chr(13) & Chr(10) &
                     "                    ELSE " & Chr(13) & Chr(10) &
                     "                    BEGIN SET @SONUC=1  END" & Chr(13) & Chr(10) &
                     "                    END " & Chr(13) & Chr(10) &
                     "                    select @SONUC"
-            Com.Parameters.AddWithValue("@KARSIREFNO", txtkasfiskarsirefno.Text.Trim)
-            ' A result of "0" blocks the delete with the e-ledger message. Any other result lets
-            ' deletion continue.
+            Com.Parameters.AddWithValue("@KARSIREFNO", txtkasfisrefno.Text.Trim)
+            ' A result of "0" blocks the delete with the e-ledger message: the voucher's month is on or
+            ' before the last month whose e-ledger was sent (EDEFTER). Any other result lets deletion continue.
             If Com.ExecuteScalar.ToString.Trim = "0" Then
                 If Me.Baglan.State = ConnectionState.Open Then Me.Baglan.Close()
                 Msg.Mesaj("E-Defter Gönderilmiş Ayda İşlem Yapılamaz ...", True)
@@ -322,9 +327,11 @@ Partial Public Class FrmKasaFis
             ' which asks whether to abort, is not.
             If Msg.Sor(Msg.AskDelete, True) = Windows.Forms.DialogResult.OK Then
                 If Msg.Sor("İşlemi Kesmek İster Misiniz ...", True) = Windows.Forms.DialogResult.OK Then
+                    If Me.Baglan.State = ConnectionState.Open Then Me.Baglan.Close()
                     Exit Sub
                 End If
             Else
+                If Me.Baglan.State = ConnectionState.Open Then Me.Baglan.Close()
                 Exit Sub
             End If
             ' Both deletes share one transaction, so the header and its lines are removed together

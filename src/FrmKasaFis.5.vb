@@ -222,6 +222,16 @@ Partial Public Class FrmKasaFis
                         KasaMuhGetir(sorgu)
                     Else
                         If Baglan.State = ConnectionState.Open Then Baglan.Close()
+
+                        ' Zero or several accounts open the picker, prefilled with the typed text;
+                        ' with none chosen, the name of an earlier account is cleared.
+                        Dim getir = New FrmListMuhasebe(True)
+                        getir.txtAra.Text = e.Value.ToString.Trim
+                        If getir.ShowDialog = DialogResult.OK Then
+                            KasaMuhGetir(getir.Result(0).HesKod)
+                        Else
+                            GridViewKasaFisHar.SetFocusedRowCellValue("KASHARMUHADI", "")
+                        End If
                     End If
 
                 End If

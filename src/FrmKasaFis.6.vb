@@ -227,6 +227,7 @@ Partial Public Class FrmKasaFis
 								"CARFIS WITH(NOLOCK) WHERE CARFISTOPREFNO=@TopRefNo)"
 			oSQL.Parameters.AddWithValue("@TopRefNo", txtkasfistopcarrefno.Text.Trim)
 			Dim rakrefno As Integer = oSQL.ExecuteScalar
+			If Baglan.State = ConnectionState.Open Then Baglan.Close()
 			If rakrefno < 1 Then
 				Exit Sub
 			End If
@@ -236,6 +237,7 @@ Partial Public Class FrmKasaFis
 			x.ShowDialog()
 
 		Catch ex As Exception
+			If Baglan.State = ConnectionState.Open Then Baglan.Close()
 			Msg.Hata(ex)
 		End Try
 	End Sub

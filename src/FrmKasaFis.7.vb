@@ -102,7 +102,7 @@ Partial Public Class FrmKasaFis
             End If
 
             'KTIPKSEÇİLİ İSE AÇILMASIN
-            If txtKasFisKarKod.Text.Trim = "" Then
+            If sec_karsikasa = "" Or TipFis.KASFTKARFTNO = "0" Then
                 btnSeciliKarsiKasaKarti.Enabled = False
                 btnSeciliKarsiKasaDefteri.Enabled = False
             Else

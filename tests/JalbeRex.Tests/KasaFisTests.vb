@@ -306,6 +306,8 @@ Public Class KasaFisTests
         Using E As New Ekran
             Dim K = Kasa()
             Dim f = Tahsilat(K, Cari(), 40D)
+            Dim Once = Today.AddMonths(-1)
+            Sunucu.Deger("INSERT INTO EDEFTER (EDEFYIL,EDEFAY) VALUES (" & Once.Year & "," & Once.Month & ")")
             Dim Ref = f.txtkasfisrefno.Text, Muh = f.txtkasfismuhrefno.Text, Car = f.txtkasfistopcarrefno.Text
             E.Cevap = AddressOf SilCevap
             f.btnSil.PerformClick()
@@ -322,6 +324,14 @@ Public Class KasaFisTests
             g.btnSil.PerformClick()
             Assert.Equal(1D, Sayi("SELECT COUNT(*) FROM KASAFIS WHERE KASFISREFNO=" & g.txtkasfisrefno.Text))
             Assert.Equal(4D, Bakiye(K))
+
+            ' Mended: the e-ledger check never read the sent months, so a voucher of a sent month was deleted too.
+            Sunucu.Deger("INSERT INTO EDEFTER (EDEFYIL,EDEFAY) VALUES (" & Today.Year & "," & Today.Month & ")")
+            E.Cevap = AddressOf SilCevap
+            g.btnSil.PerformClick()
+            Sunucu.Deger("DELETE FROM EDEFTER")
+            Assert.Contains("E-Defter Gönderilmiş Ayda İşlem Yapılamaz ...", E.Mesajlar)
+            Assert.Equal(1D, Sayi("SELECT COUNT(*) FROM KASAFIS WHERE KASFISREFNO=" & g.txtkasfisrefno.Text))
             Ekran.Kapat()
         End Using
     End Sub
@@ -435,6 +445,10 @@ Public Class KasaFisTests
             Assert.Equal({O, C, "Ünvan " & C, "120 " & C, "EUR", "EA", O},
                          {"KASHAROZKOD", "KASHARCARKOD", "KASHARCARUNVAN", "KASHARMUHKOD", "KASHARDOVKOD", "KASHARDOVTUR", "KASHARMASMER"}.Select(Function(a) v.GetRowCellValue(0, a).ToString).ToArray)
             Assert.Empty(E.Mesajlar)
+            ' Mended: a typed text that matches several accounts opened no picker and kept the earlier name.
+            E.Pencereler.Add(Sec("MUHKOD", "100 " & K))
+            Hucre(f, 0, "KASHARMUHKOD", "KF")
+            Assert.Equal({"100 " & K, "Kasa " & K}, {v.GetRowCellValue(0, "KASHARMUHKOD"), v.GetRowCellValue(0, "KASHARMUHADI")})
             Ekran.Kapat()
         End Using
     End Sub

@@ -46,6 +46,12 @@ FATFTNO int NOT NULL DEFAULT 0, FATFTKOD nvarchar(40) NOT NULL DEFAULT '',
 FATFTACIKLAMA nvarchar(80) NOT NULL DEFAULT '', FATFTKASFTNO int NOT NULL DEFAULT 0,
 PRIMARY KEY (FATFTNO));
 
+-- Months whose e-ledger has been sent (written by the ledger module); a cash voucher dated on or before the last one
+-- can't be deleted.
+CREATE TABLE EDEFTER (
+EDEFYIL int NOT NULL DEFAULT 0, EDEFAY int NOT NULL DEFAULT 0,
+PRIMARY KEY (EDEFYIL, EDEFAY));
+
 -- E-ledger document type of ledger lines per module, general voucher type and operation type (0 = any).
 CREATE TABLE MUHBELTUR (
 BELMODUL int NOT NULL DEFAULT 0, BELGENFTNO int NOT NULL DEFAULT 0, BELISLEMNO int NOT NULL DEFAULT 0,
