@@ -144,12 +144,10 @@ Partial Public Class FrmKasaKarti
                 Komut.Parameters.AddWithValue("@KASCALFLAG", txtkascalflag.EditValue.ToString.Trim)
                 Komut.Parameters.AddWithValue("@KASTERSBAK", txtkastersbak.EditValue.ToString.Trim)
                 Komut.Parameters.AddWithValue("@KASTARKONT", txtkastarkontrol.EditValue.ToString.Trim)
-                ' Empty means 0. Otherwise the text is parsed with the current culture, passed
-                ' through Single and given a dot as the decimal separator, so 1234,50 is sent as
-                ' "1234.5". Single keeps only about seven significant digits, so large limits lose
-                ' precision and can turn into exponent form.
-                Komut.Parameters.AddWithValue("@KASENAZTUT", If(txtkasenaz.Text.ToString.Trim = "", "0", Replace(CSng(CDec(txtkasenaz.Text).ToString.Trim).ToString, ",", ".")))
-                Komut.Parameters.AddWithValue("@KASENFAZLATUT", If(txtkasencok.Text.ToString.Trim = "", "0", Replace(CSng(CDec(txtkasencok.Text).ToString.Trim).ToString, ",", ".")))
+                ' Empty means 0. Otherwise the text is parsed as a decimal with the current culture
+                ' and given a dot as the decimal separator, so 1234,50 is sent as "1234.50".
+                Komut.Parameters.AddWithValue("@KASENAZTUT", If(txtkasenaz.Text.ToString.Trim = "", "0", Replace(CDec(txtkasenaz.Text).ToString.Trim, ",", ".")))
+                Komut.Parameters.AddWithValue("@KASENFAZLATUT", If(txtkasencok.Text.ToString.Trim = "", "0", Replace(CDec(txtkasencok.Text).ToString.Trim, ",", ".")))
                 Komut.Parameters.AddWithValue("@KASSONTAHTAR", If(txtkassontahsiltar.Text.Trim = "", #1/1/1900#, CDate(txtkassontahsiltar.Text)))
                 Komut.Parameters.AddWithValue("@KASSONTEDTAR", If(txtkassontediyetar.Text.Trim = "", #1/1/1900#, CDate(txtkassontediyetar.Text)))
                 Komut.Parameters.AddWithValue("@KASONAYTAR", If(txtkassononaytar.Text.Trim = "", #1/1/1900#, CDate(txtkassononaytar.Text)))
@@ -267,6 +265,7 @@ VALUES('" & Moduller.Kasa & "',1,1,@KASKOD,@KULKOD,'" & Now.ToString("yyyyMMdd H
                 Dim Dr As SqlClient.SqlDataReader = Komut.ExecuteReader
                 If Dr.Read = True Then
                     Dr.Close()
+                    If Baglan.State = ConnectionState.Open Then Baglan.Close()
                     Msg.Mesaj("Hareket Görmüş Kasa Kartı İptal Edilemez...", True) : Exit Sub
                 Else
                     Dr.Close()
@@ -276,10 +275,12 @@ VALUES('" & Moduller.Kasa & "',1,1,@KASKOD,@KULKOD,'" & Now.ToString("yyyyMMdd H
                     ' Second confirmation: here OK means cancel, so the delete only goes ahead if
                     ' the user declines.
                     If Msg.Sor("İşlemi Kesmek İster Misiniz ...", True) = Windows.Forms.DialogResult.OK Then
+                        If Baglan.State = ConnectionState.Open Then Baglan.Close()
                         Exit Sub
                     Else
                     End If
                 Else
+                    If Baglan.State = ConnectionState.Open Then Baglan.Close()
                     Exit Sub
                 End If
 

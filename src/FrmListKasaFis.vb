@@ -122,6 +122,7 @@ Public Class FrmListKasaFis
             secKullanici.DisplayMember = "KULADI"
             If Baglan.State = ConnectionState.Open Then Baglan.Close()
         Catch ex As Exception
+            If Baglan.State = ConnectionState.Open Then Baglan.Close()
             Msg.Hata(ex)
         End Try
     End Sub
@@ -257,7 +258,7 @@ WHERE KASHARREFNO='" & GridViewFisListesi.GetFocusedRowCellValue("KASFISREFNO").
                 fis.ShowDialog()
             End If
         Catch ex As Exception
-
+            Msg.Hata(ex)
         End Try
     End Sub
     Private Sub btnDuzenle_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles btnDuzenle.ItemClick
@@ -284,7 +285,7 @@ WHERE KASHARREFNO='" & GridViewFisListesi.GetFocusedRowCellValue("KASFISREFNO").
             FRM.ShowDialog()
 
         Catch ex As Exception
-
+            Msg.Hata(ex)
         End Try
     End Sub
     Private Sub btnKapat_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles btnKapat.ItemClick
@@ -311,7 +312,7 @@ WHERE KASHARREFNO='" & GridViewFisListesi.GetFocusedRowCellValue("KASFISREFNO").
             Dim FRM As New FrmExport(GridViewKalemListesi, "Kasa Fiş Kalem Listesi")
             FRM.ShowDialog()
         Catch ex As Exception
-
+            Msg.Hata(ex)
         End Try
     End Sub
     ''' <summary>

@@ -163,6 +163,7 @@ Public Class FrmListKasaKart
                     ' The existing card is opened by code and shown modally.
                     Form.eski_kasakart(Kod)
                     Form.ShowDialog()
+                    Form.Dispose()
                 End If
             End If
 
@@ -214,12 +215,14 @@ Public Class FrmListKasaKart
             Dim da As New SqlDataAdapter(cmd)
             Dim tablo As New DataTable
             da.Fill(tablo)
+            If Baglan.State = ConnectionState.Open Then Baglan.Close()
 
 
             GridControl1.DataSource = tablo
             GridViewKasaKartListesi.OptionsView.ColumnAutoWidth = False
         Catch ex As Exception
-
+            If Baglan.State = ConnectionState.Open Then Baglan.Close()
+            Msg.Hata(ex)
         End Try
     End Sub
 
@@ -290,7 +293,7 @@ Public Class FrmListKasaKart
             Dim Form As New ObredexForms.FrmExport(GridViewKasaKartListesi, "Kasa Kartı Listesi")
             Form.ShowDialog()
         Catch ex As Exception
-
+            Msg.Hata(ex)
         End Try
     End Sub
 

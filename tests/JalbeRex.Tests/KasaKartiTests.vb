@@ -146,6 +146,21 @@ Public Class KasaKartiTests
         End Using
     End Sub
 
+    ''' <summary>Mended: the limits went through Single, so 12.345.678,91 was stored as 12345680.</summary>
+    <Fact>
+    Public Sub K4_TutarSinirlariTamKaydedilir()
+        Using E As New Ekran
+            Dim Kod = Kart()
+            Dim K = Ac(Kod)
+            K.txtkasenaz.Text = "12345678,91"
+            K.txtkasencok.Text = "1234567,89"
+            K.btnKaydet.PerformClick()
+            Assert.Equal(12345678.91D, CDec(Deger("KASENAZTUT", Kod)))
+            Assert.Equal(1234567.89D, CDec(Deger("KASENFAZLATUT", Kod)))
+            Ekran.Kapat()
+        End Using
+    End Sub
+
     <Fact>
     Public Sub K4_KaydetVeYeni_KaydedipEkraniTemizler()
         Using E As New Ekran
@@ -496,6 +511,33 @@ Public Class KasaKartiTests
             Dugme(L.txtarama, 0)
             Assert.Equal("", L.txtarama.Text)
             Assert.True(L.GridViewKasaKartListesi.DataRowCount > 1)
+            Ekran.Kapat()
+        End Using
+    End Sub
+
+    Private Shared ReadOnly ListeBaglan As FieldInfo = GetType(FrmListKasaKart).GetField("Baglan", BindingFlags.NonPublic Or BindingFlags.Instance)
+
+    ''' <summary>Mended: every list query left the form's connection open for as long as the form lived.</summary>
+    <Fact>
+    Public Sub C1_ListeSorgudanSonraBaglantiKapanir()
+        Using E As New Ekran
+            Dim L = Liste()
+            L.txtarama.Text = Kart()
+            Ekran.Bekle()
+            Assert.Equal(1, L.GridViewKasaKartListesi.DataRowCount)
+            Assert.Equal(ConnectionState.Closed, CType(ListeBaglan.GetValue(L), SqlClient.SqlConnection).State)
+            Ekran.Kapat()
+        End Using
+    End Sub
+
+    ''' <summary>Mended: a list query that failed (here the server can't be reached) was dropped with no message.</summary>
+    <Fact>
+    Public Sub C1_ListeSorgusuHataVerinceBildirir()
+        Using E As New Ekran
+            Dim L = Liste()
+            ListeBaglan.SetValue(L, New SqlClient.SqlConnection("Data Source=127.0.0.1,1;User ID=sa;Password=sa;Connect Timeout=2"))
+            L.BarButtonItem7.PerformClick()
+            Assert.Single(E.Mesajlar)
             Ekran.Kapat()
         End Using
     End Sub
