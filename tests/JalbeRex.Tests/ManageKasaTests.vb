@@ -116,20 +116,35 @@ Public Class ManageKasaTests
     ''' <summary>
     ''' Mended slip (ManageKasa.KasaToCari): the customer document-number counter was set to
     ''' (last-1) + lines, one short of the last number it handed out, so the next customer voucher
-    ''' got the same document number again.
+    ''' got the same document number again. Mended too: a series still at 0 gave no number at all.
     ''' </summary>
     <Fact>
     Public Sub KasaToCari_CariEvrakNoSayaciSonNumarayiTutar()
         Dim Kod = Kart()
-        ' KasaToCari numbers customer vouchers only when the series has passed 0.
-        Sunucu.Deger("UPDATE EVRAKNO SET EVRNO=100 WHERE EVRNOMODUL=2 AND EVRSIRANO=1 AND EVRNO=0")
+        ' A series still at 0, as a new company has it, starts at 1.
+        Sunucu.Deger("UPDATE EVRAKNO SET EVRNO=0 WHERE EVRNOMODUL=2 AND EVRSIRANO=1")
         Dim R1 = Kaydet(Fis(Kod, 1, Satir(1, 10D, "C1" & Kod), Satir(1, 11D, "C1" & Kod)))
         Dim R2 = Kaydet(Fis(Kod, 1, Satir(1, 20D, "C2" & Kod)))
         Dim No1 = Sunucu.Deger("SELECT CARFISEVRAKNO1 FROM CARFIS WHERE CARFISTOPREFNO=" & R1.CarRefNo).ToString
         Dim No2 = Sunucu.Deger("SELECT CARFISEVRAKNO1 FROM CARFIS WHERE CARFISTOPREFNO=" & R2.CarRefNo).ToString
+        Assert.Equal("CTH000001", No1)
         Assert.Matches("^CTH\d{6}$", No2)
         Assert.Equal(CInt(No1.Substring(3)) + 1, CInt(No2.Substring(3)))
         Assert.Equal(CDec(No2.Substring(3)), Sayi("SELECT EVRNO FROM EVRAKNO WHERE EVRNOMODUL=2 AND EVRSIRANO=1"))
+    End Sub
+
+    ''' <summary>
+    ''' Mended (ManageKasa.InsertKasaFis): the customer reference counter never moved, so once an edit dropped a
+    ''' voucher's customer vouchers, the next voucher took their reference again.
+    ''' </summary>
+    <Fact>
+    Public Sub InsertKasaFis_CariReferansiYenidenVerilmez()
+        Dim Kod = Kart()
+        Dim R = Kaydet(Fis(Kod, 1, Satir(1, 10D, "C1" & Kod)))
+        Dim f = Fis(Kod, 1, Satir(1, 10D, ""))
+        f.KASFISREFNO = R.RefNo : f.KASFISEVRAKNO1 = R.EvrakNo
+        Kaydet(f)
+        Assert.True(Kaydet(Fis(Kod, 1, Satir(1, 20D, "C2" & Kod))).CarRefNo > R.CarRefNo)
     End Sub
 
     <Fact>
@@ -208,6 +223,25 @@ Public Class ManageKasaTests
         End Using
         Assert.Equal(Once, Sayi(Say))
         Assert.Equal(0D, Sayi("SELECT KASBAKIYE FROM KASAKART WHERE KASKOD='" & Kod & "'"))
+    End Sub
+
+    ''' <summary>
+    ''' Mended (ManageKasa.InsertKasaFis): the module lock was released only on success, so a rejected ledger
+    ''' account or a failing line left it taken for a caller that commits, or runs without a transaction.
+    ''' </summary>
+    <Fact>
+    Public Sub InsertKasaFis_RetVeHatadaKilitBirakilir()
+        Dim Kod = Kart(), Kod2 = Kart(), Kutu = 0
+        Sunucu.Deger("UPDATE KASAKART SET KASMUHKODU='' WHERE KASKOD='" & Kod & "'")
+        Assert.True(Kutulu(Function() Calistir(Function(m) m.InsertKasaFis(New List(Of KASAFIS) From {Fis(Kod, 1, Satir(1, 5D, ""))})) Is Nothing, Kutu))
+        Assert.Equal(0D, Sayi("SELECT LOCKDEGER FROM LOCKTABLE WHERE LOCKMODUL=38"))
+        Using Baglan As New SqlConnection(Sunucu.BaglantiCumlesi)
+            Baglan.Open()
+            Dim Hatali = Fis(Kod2, 1, Satir(1, 6D, ""))
+            Hatali.KASAHARLIST.Add(Nothing)
+            Assert.ThrowsAny(Of Exception)(Sub() Call New ManageKasa(New SqlCommand With {.Connection = Baglan}, MasterName, KulKod).InsertKasaFis(New List(Of KASAFIS) From {Hatali}))
+        End Using
+        Assert.Equal(0D, Sayi("SELECT LOCKDEGER FROM LOCKTABLE WHERE LOCKMODUL=38"))
     End Sub
 
     ''' <summary>Runs a check whose failure shows a message box; every box is closed and counted.</summary>

@@ -170,7 +170,7 @@ Namespace rObredex.Data.Eta.Manage
                             sr.Close()
                         End If
                         If VarsMuhRefNo <> 0 Then ManageMuhasebe.DeleteMuhasebeFis(VarsMuhRefNo)
-                        If VarsTopCarRef <> 0 Then ManageCari.DeleteCariTopRefFis(VarsTopCarRef)
+                        If VarsTopCarRef <> 0 Then ManageCari.DeleteCariTopRefFis(VarsTopCarRef) : VarsTopCarRef = 0
                         ' Cash codes of the old lines are collected before the lines are deleted,
                         ' so those balances are recomputed at the end even if the new lines no
                         ' longer use those codes.
@@ -191,8 +191,9 @@ Namespace rObredex.Data.Eta.Manage
                     Dim g_CariHarCount As Integer = 0
 
                     ' An empty line list still saves the header, with all totals 0 and no ledger
-                    ' voucher.
+                    ' voucher (ledger reference 0; a changed voucher's old one was deleted above).
                     If _KasFis.KASAHARLIST.Count = 0 Then
+                        VarsMuhRefNo = 0
                     Else
                         Dim g_ActiveKasaKod As String = ""
                         Dim g_ActiveKasaMuhKod As String = ""
@@ -238,8 +239,9 @@ Namespace rObredex.Data.Eta.Manage
                                         End Try
                                         g_ActiveKasaMuhKod = KasaHar.KASHARKASMUHKOD
                                         ' If the ledger code is rejected, the function returns
-                                        ' Nothing at once. Vouchers already handled in this call
-                                        ' stay written, and the rest of the list is not processed.
+                                        ' Nothing at once (Finally still releases the lock). Vouchers
+                                        ' already handled in this call stay written until the caller
+                                        ' rolls back, and the rest of the list is not processed.
                                         If Control.Muhasebe(KasaHar.KASHARKASMUHKOD) Then Else Exit Function
                                     ElseIf KasaHar.KASHARKASMUHKOD = "" Then
                                         KasaHar.KASHARKASMUHKOD = g_ActiveKasaMuhKod
@@ -337,8 +339,8 @@ Namespace rObredex.Data.Eta.Manage
                     ' Customer vouchers are generated only when no counter voucher is used and at
                     ' least one line counted a customer code.
                     If VarsCariCommit = 1 And VarsCariFisTip <> 0 And g_CariHarCount > 0 And VarsayılanKarsıDevir <> 1 Then
-                        ' Customer vouchers from an earlier save are removed by their top
-                        ' reference before new ones are generated.
+                        ' Customer vouchers under a top reference passed in with a new voucher are
+                        ' removed before new ones are generated (a changed voucher's went above).
                         If VarsTopCarRef <> 0 Then
                             Command.CommandText = "DELETE FROM CARFIS " & vbCrLf &
                                         "WHERE CARFISREFNO IN (SELECT CARHARREFNO FROM CARHAR WHERE CARHARTOPREFNO='" & VarsTopCarRef & "')" & vbCrLf &
@@ -349,6 +351,8 @@ Namespace rObredex.Data.Eta.Manage
                         ' For example, 900 with three customers gives 900, 901 and 902.
                         VarsTopCarRef = Genel.GetEtaRefNo(2, Command)
                         KasaToCari(KasnFisRefNo, VarsTopCarRef, ModelFisTip_Cari.CARFTNO, ModelFisTip_Cari.CARFTEVRAKNO)
+                        ' The customer counter records the highest reference just written, one below the next free one.
+                        Genel.SetEtaRefNo(2, Genel.GetEtaRefNo(2, Command) - 1)
                         _KasFis.KASFISTOPCARREFNO = VarsTopCarRef
                     End If
 
@@ -375,10 +379,12 @@ Namespace rObredex.Data.Eta.Manage
                 For i = 0 To Dt_KasaHar.Rows.Count - 1
                     Mzn.Kasa(Dt_KasaHar(i).Item(0).ToString.Trim)
                 Next
-                Genel.SetLockTable(38, Command)
                 Return Results
             Catch ex As Exception
                 Throw ex
+            Finally
+                ' The lock is released on every exit: success, a rejected ledger code or an error.
+                Genel.SetLockTable(38, Command)
             End Try
 
         End Function
@@ -574,8 +580,8 @@ Namespace rObredex.Data.Eta.Manage
 
         ''' <summary>
         ''' Creates one cash voucher from the invoice's cash payment rows. Returns an empty IResult
-        ''' (RefNo 0) when there are no such rows or when any step throws, so callers must check
-        ''' RefNo.
+        ''' (RefNo 0) when there are no such rows, so callers must check RefNo; a failing step
+        ''' throws, leaving the rollback to the caller.
         ''' </summary>
         Function FaturaToKasa(ByVal Fatura As FATFIS) As IResult
             Try
@@ -698,7 +704,7 @@ Namespace rObredex.Data.Eta.Manage
                     FaturaToKasa = New IResult
                 End If
             Catch ex As Exception
-                FaturaToKasa = New IResult
+                Throw ex
             End Try
         End Function
 
@@ -709,7 +715,7 @@ Namespace rObredex.Data.Eta.Manage
                 "SET @CARREFNO='" & CarRefNo & "'; /*Yeni Cari Referansı*/" & vbCrLf &
                 "SET @CARFISTIP='" & CarFisTip & "';" & vbCrLf &
                 "SET @CAREVRNO='" & CarEvrNo & "';" & vbCrLf &
-                "SET @EVRNO=ISNULL((SELECT  TOP 1 EVRNO  FROM " & SirketName & "..EVRAKNO WHERE EVRNOMODUL=2 AND EVRSIRANO=@CAREVRNO),0);" & vbCrLf &
+                "SET @EVRNO=ISNULL((SELECT  TOP 1 EVRNO  FROM " & SirketName & "..EVRAKNO WHERE EVRNOMODUL=2 AND EVRSIRANO=@CAREVRNO),-1);" & vbCrLf &
                 "" & vbCrLf &
                 "" & vbCrLf &
                 "WITH HAREKET AS (" & vbCrLf &
@@ -757,7 +763,7 @@ Namespace rObredex.Data.Eta.Manage
                 "SELECT [KASFISTAR],SS.ID [KASFISREFNO],@CARFISTIP [KASFISTIPI], [KASFISKAYONC], [KASFISOZELFIS], [KASFISKAYNAK],0 [KASFISKARREFNO],0 [KASFISMUHREFNO]," & vbCrLf &
                 "SS.CARKOD [KASFISCARKOD],SS.CARUNVAN [KASFISCARUNVAN],'' [KASFISCARKARSIKOD],'' [KASFISCARKARSIUNVAN], [KASFISOZKOD1], [KASFISOZKOD2], [KASFISOZKOD3]," & vbCrLf &
                 "[KASFISACIKLAMA1], [KASFISACIKLAMA2], [KASFISACIKLAMA3]," & vbCrLf &
-                " CASE WHEN @EVRNO=0 THEN '' ELSE ISNULL((SELECT EVRONTAKI + REPLICATE('0' ,EVRHANEBOY-LEN(EVRNO+SS.SIRANO)) + CAST(EVRNO +SS.SIRANO AS VARCHAR) FROM " & SirketName & "..EVRAKNO WHERE EVRNOMODUL=2 AND EVRSIRANO=@CAREVRNO),'') END [KASFISEVRAKNO1], " & vbCrLf &
+                " CASE WHEN @EVRNO<0 THEN '' ELSE ISNULL((SELECT EVRONTAKI + REPLICATE('0' ,EVRHANEBOY-LEN(EVRNO+SS.SIRANO)) + CAST(EVRNO +SS.SIRANO AS VARCHAR) FROM " & SirketName & "..EVRAKNO WHERE EVRNOMODUL=2 AND EVRSIRANO=@CAREVRNO),'') END [KASFISEVRAKNO1], " & vbCrLf &
                 "[KASFISEVRAKNO1], [KASFISEVRAKNO3], [KASFISDOVTAR]," & vbCrLf &
                 "ISNULL((SELECT SUM(KASHARTUTAR) FROM " & SirketName & "..KASAHAR FF WHERE KASHARREFNO=@KASREFNO AND FF.KASHARCARKOD=SS.CARKOD AND FF.KASHARGCFLAG=2 ),0) [KASFISBORCTOP]," & vbCrLf &
                 "ISNULL((SELECT SUM(KASHARTUTAR) FROM " & SirketName & "..KASAHAR FF WHERE KASHARREFNO=@KASREFNO AND FF.KASHARCARKOD=SS.CARKOD AND FF.KASHARGCFLAG=1 ),0) [KASFISALACAKTOP]," & vbCrLf &
@@ -768,7 +774,7 @@ Namespace rObredex.Data.Eta.Manage
                 "[KASFISDOVTUR], [KASFISDOVKUR], [KASFISKARTDOVTOP], [KASFISTRNTAR], [KASFISTRNREFNO], [KASFISTRNTIPI] FROM (" & vbCrLf &
                 "SELECT @KASREFNO AS KASREF,* FROM FIS INNER JOIN " & SirketName & "..KASAFIS ON KASFISREFNO=@KASREFNO)SS" & vbCrLf &
                 "" & vbCrLf &
-                "IF @EVRNO>0 BEGIN" & vbCrLf &
+                "IF @EVRNO>=0 BEGIN" & vbCrLf &
                 "update " & SirketName & "..EVRAKNO SET EVRNO=@EVRNO + ISNULL((SELECT COUNT(DISTINCT KASHARCARKOD) FROM " & SirketName & "..KASAHAR WHERE KASHARREFNO=@KASREFNO AND KASHARCARKOD<>''),0)" & vbCrLf &
                 "WHERE EVRNOMODUL=2 AND EVRSIRANO=@CAREVRNO " & vbCrLf &
                 "END"
