@@ -466,6 +466,9 @@ Partial Public Class FrmKasaFis
                 End If
             End If
 
+            ' A voucher type that posts to the ledger (KASGENFTMUH) has its ledger voucher type and
+            ' each line's accounts checked here.
+            If TipGenel.KASGENFTMUH = "1" Then MuhasebeFlag = True
             If MuhasebeFlag And Config(0).MdlMuhasebe Then
 
                 SelectCmd.CommandText = "SELECT TOP 1 MUHFTEVRAKNO FROM " & SirketName & "..MUHFISTIP WITH(NOLOCK) WHERE MUHFTNO='" & TipFis.KASFTMUHFTNO & "'"
@@ -517,6 +520,7 @@ Partial Public Class FrmKasaFis
                                 End If
                             End If
                         ElseIf MuhasebeFlag And KasKod = "" And IslemTip <> "" Then
+                            If Con.State = ConnectionState.Open Then Con.Close()
                             Msg.Mesaj("Kasa Kartına Ait Muhasebe Hesabı Bulunamadı ....", True)
                             GridViewKasaFisHar.FocusedColumn = GridViewKasaFisHar.Columns("KASHARKASKOD")
                             GridViewKasaFisHar.FocusedRowHandle = i
@@ -559,6 +563,7 @@ Partial Public Class FrmKasaFis
                             End If
 
                         ElseIf MuhasebeFlag And KasKarsiKod = "" And IslemTip <> "" And KasKarsiFlag Then
+                            If Con.State = ConnectionState.Open Then Con.Close()
                             Msg.Mesaj("Karşı Kasa Kartına Ait Muhasebe Hesabı Bulanamadı ....", True)
                             GridViewKasaFisHar.FocusedColumn = GridViewKasaFisHar.Columns("KASHARKASKOD")
                             GridViewKasaFisHar.FocusedRowHandle = i

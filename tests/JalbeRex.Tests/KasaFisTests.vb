@@ -641,6 +641,15 @@ Public Class KasaFisTests
             Dene(Virman(Kasa(1, 1), Kasa(), 1D, Today.AddDays(-1)), "Bu Tarihte İşlem Görmez")
             Dene(Virman(Kasa(), Kasa(1, 1), 1D, Today.AddDays(-1)), "Bu Tarihte İşlem Görmez")
             Dene(Virman(Kasa(), Kasa(), 1D, #6/14/2001#), "Kapalı Bir Döneme Ait")
+            ' Mended: the ledger account checks never ran, so a line on an account with sub-accounts was saved.
+            Dim Ust = "602 " & Yeni()
+            Sunucu.Deger("INSERT INTO MUHHESAP (MUHKOD,MUHADI1) VALUES ('" & Ust & "','Gelir'),('" & Ust & " 01','Kira')")
+            Dim g = Fis(1)
+            g.txtkasfiskod.Text = Kasa()
+            E.Pencereler.Add(Sec("MUHKOD", Ust))
+            Hucre(g, 0, "KASHARISTIPNO", 1) : Hucre(g, 0, "KASHARMUHKOD", Ust) : Hucre(g, 0, "KASHARBORC", 1D)
+            g.btnKaydet.PerformClick()
+            Dene(g, "Alt Seviyesi Mevcut")
             Assert.Equal(Once, Sayi("SELECT COUNT(*) FROM KASAFIS"))
             Ekran.Kapat()
         End Using

@@ -204,6 +204,10 @@ Public Class ManageKasaTests
         Assert.True(R.RefNo > 0)
         Assert.Equal(500D, Sayi("SELECT KASFISBORCTOP FROM KASAFIS WHERE KASFISKAYNAK=3 AND KASFISREFNO=" & R.RefNo))
         Assert.Equal(500D, Sayi("SELECT KASHARTUTAR FROM KASAHAR WHERE KASHARKASKOD='" & Kod & "' AND KASHARREFNO=" & R.RefNo))
+        ' Mended: a failing step (here the invoice's cash voucher is still stored under its reference) gave the
+        ' same empty result as an invoice with no cash rows.
+        Assert.ThrowsAny(Of Exception)(Sub() Calistir(Function(m) m.FaturaToKasa(New ObredexCommon.Obredex.Data.Eta.Models.ModelFaturaGrup.FATFIS With {
+                             .FATFISREFNO = FatRef, .FATFISKASREFNO = R.RefNo, .FATFISTIPI = 1, .FATFISTAR = Today, .FATFISGCFLAG = 2})))
     End Sub
 
     ''' <summary>The second voucher of a list fails after the first is fully written; the caller's rollback leaves nothing.</summary>
