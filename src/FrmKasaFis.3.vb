@@ -226,8 +226,6 @@ Partial Public Class FrmKasaFis
                         ' A work flag of "0" means the desk card is closed, and it cannot take new
                         ' movements.
                         If [ReadCmd]("KASCALFLAG").ToString.Trim = "0" Then
-                            [ReadCmd].Close()
-                            If Con.State = ConnectionState.Open Then Con.Close()
                             Msg.Mesaj("Belirtmiş Olduğunuz Kasa Kartı Çalışma Durumu Kapalı ...(" & If(KasKod <> "", KasKod, txtkasfiskod.Text.Trim) & ")", True)
                             XtraTabControl1.SelectedTabPage = tabFisBilgileri
                             Exit Sub
@@ -236,8 +234,6 @@ Partial Public Class FrmKasaFis
                         ' The desk's date control is applied to KasTaribi. For an existing voucher
                         ' this is the stored date, not the date currently in the form.
                         If Control.KasaCalisma(KasTarKont, KasTaribi) = False Then
-                            [ReadCmd].Close()
-                            If Con.State = ConnectionState.Open Then Con.Close()
                             Exit Sub
                         End If
 
@@ -283,15 +279,13 @@ Partial Public Class FrmKasaFis
                             Dim KasMuhKod As String = [ReadCmd]("KASMUHKODU").ToString.Trim
 
                             If [ReadCmd]("KASCALFLAG").ToString.Trim = "0" Then
-                                [ReadCmd].Close()
-                                If Con.State = ConnectionState.Open Then Con.Close()
                                 Msg.Mesaj("Belirtmiş Olduğunuz Karşı Kasa Kartı Çalışma Durumu Kapalı ...(" & If(KasKarsiKod <> "", KasKarsiKod, txtKasFisKarKod.Text.Trim) & ")", True)
                                 XtraTabControl1.SelectedTabPage = tabFisBilgileri
                                 Exit Sub
                             End If
 
 
-                            If Control.KasaCalisma(KasTarKont, KasTaribi) = False Then [ReadCmd].Close() : Con.Close() : Exit Sub
+                            If Control.KasaCalisma(KasTarKont, KasTaribi) = False Then Exit Sub
 
                             [ReadCmd].Close()
                             ' The counter desk's ledger account goes into KASHAREKCHAR2, which the
@@ -520,7 +514,6 @@ Partial Public Class FrmKasaFis
                                 End If
                             End If
                         ElseIf MuhasebeFlag And KasKod = "" And IslemTip <> "" Then
-                            If Con.State = ConnectionState.Open Then Con.Close()
                             Msg.Mesaj("Kasa Kartına Ait Muhasebe Hesabı Bulunamadı ....", True)
                             GridViewKasaFisHar.FocusedColumn = GridViewKasaFisHar.Columns("KASHARKASKOD")
                             GridViewKasaFisHar.FocusedRowHandle = i
@@ -563,7 +556,6 @@ Partial Public Class FrmKasaFis
                             End If
 
                         ElseIf MuhasebeFlag And KasKarsiKod = "" And IslemTip <> "" And KasKarsiFlag Then
-                            If Con.State = ConnectionState.Open Then Con.Close()
                             Msg.Mesaj("Karşı Kasa Kartına Ait Muhasebe Hesabı Bulanamadı ....", True)
                             GridViewKasaFisHar.FocusedColumn = GridViewKasaFisHar.Columns("KASHARKASKOD")
                             GridViewKasaFisHar.FocusedRowHandle = i
@@ -810,6 +802,9 @@ Partial Public Class FrmKasaFis
             ' This catches failures during validation, before the transaction is opened.
             If Con.State = ConnectionState.Open Then Con.Close()
             Msg.Hata(ex)
+        Finally
+            ' Every exit, including the refusals above, leaves the call's connection (and any reader on it) closed.
+            If Con.State = ConnectionState.Open Then Con.Close()
         End Try
 
     End Sub

@@ -274,7 +274,7 @@ Partial Public Class FrmKasaFis
 
             ' There is nothing to delete when neither the voucher reference nor the counter
             ' reference is set.
-            If (txtkasfisrefno.Text.Trim = "" Or txtkasfisrefno.Text.Trim = "0") And (txtkasfiskarsirefno.Text.Trim = "" Or txtkasfiskarsirefno.Text.Trim = "0") Then Me.Baglan.Close() : Exit Sub
+            If (txtkasfisrefno.Text.Trim = "" Or txtkasfisrefno.Text.Trim = "0") And (txtkasfiskarsirefno.Text.Trim = "" Or txtkasfiskarsirefno.Text.Trim = "0") Then Exit Sub
             Dim tr As SqlTransaction
 
             Dim kasfisrefno As String = ""
@@ -283,7 +283,6 @@ Partial Public Class FrmKasaFis
             ' Deletion is refused unless one of these fields holds the cash-voucher module code.
             If txtkasfiskaynak.Text.Trim = modullerkodu.KasaFis Or txtkasfiskarsirefno.Text.Trim = modullerkodu.KasaFis Then
             Else
-                If Me.Baglan.State = ConnectionState.Open Then Me.Baglan.Close()
                 Msg.Mesaj("Kaynak Modül Kasa Değildir " & Chr(13) + Chr(10) & "Fiş Silinemez ...", True)
                 Exit Sub
             End If
@@ -291,7 +290,6 @@ Partial Public Class FrmKasaFis
             ' An empty level counts as 0. A voucher whose level is below the current user's level
             ' cannot be deleted, so a level 2 voucher is refused for a level 3 user.
             If CInt(If(txtkasfissevno.Text.Trim = "", "0", txtkasfissevno.Text.Trim)) < Islemler.KulSevNo Then
-                If Me.Baglan.State = ConnectionState.Open Then Me.Baglan.Close()
                 Msg.Mesaj("Kullanıcı Yetki Hatası ...", True)
                 Exit Sub
             End If
@@ -327,11 +325,9 @@ Partial Public Class FrmKasaFis
             ' which asks whether to abort, is not.
             If Msg.Sor(Msg.AskDelete, True) = Windows.Forms.DialogResult.OK Then
                 If Msg.Sor("İşlemi Kesmek İster Misiniz ...", True) = Windows.Forms.DialogResult.OK Then
-                    If Me.Baglan.State = ConnectionState.Open Then Me.Baglan.Close()
                     Exit Sub
                 End If
             Else
-                If Me.Baglan.State = ConnectionState.Open Then Me.Baglan.Close()
                 Exit Sub
             End If
             ' Both deletes share one transaction, so the header and its lines are removed together
@@ -374,6 +370,9 @@ Partial Public Class FrmKasaFis
         Catch ex As Exception
             If Me.Baglan.State = ConnectionState.Open Then Me.Baglan.Close()
             Msg.Hata(ex)
+        Finally
+            ' The refusals and cancellations above leave the shared connection closed too.
+            If Me.Baglan.State = ConnectionState.Open Then Me.Baglan.Close()
         End Try
     End Sub
 

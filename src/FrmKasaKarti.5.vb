@@ -265,7 +265,6 @@ VALUES('" & Moduller.Kasa & "',1,1,@KASKOD,@KULKOD,'" & Now.ToString("yyyyMMdd H
                 Dim Dr As SqlClient.SqlDataReader = Komut.ExecuteReader
                 If Dr.Read = True Then
                     Dr.Close()
-                    If Baglan.State = ConnectionState.Open Then Baglan.Close()
                     Msg.Mesaj("Hareket Görmüş Kasa Kartı İptal Edilemez...", True) : Exit Sub
                 Else
                     Dr.Close()
@@ -275,12 +274,10 @@ VALUES('" & Moduller.Kasa & "',1,1,@KASKOD,@KULKOD,'" & Now.ToString("yyyyMMdd H
                     ' Second confirmation: here OK means cancel, so the delete only goes ahead if
                     ' the user declines.
                     If Msg.Sor("İşlemi Kesmek İster Misiniz ...", True) = Windows.Forms.DialogResult.OK Then
-                        If Baglan.State = ConnectionState.Open Then Baglan.Close()
                         Exit Sub
                     Else
                     End If
                 Else
-                    If Baglan.State = ConnectionState.Open Then Baglan.Close()
                     Exit Sub
                 End If
 
@@ -314,6 +311,9 @@ VALUES('" & Moduller.Kasa & "',1,1,@KASKOD,@KULKOD,'" & Now.ToString("yyyyMMdd H
                 If Baglan.State = ConnectionState.Open Then Baglan.Close()
                 Msg.Hata(ex)
                 Exit Sub
+            Finally
+                ' The refused and cancelled deletes leave the shared connection closed too.
+                If Baglan.State = ConnectionState.Open Then Baglan.Close()
             End Try
         Catch ex As Exception
             If Baglan.State = ConnectionState.Open Then Baglan.Close()
