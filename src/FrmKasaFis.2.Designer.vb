@@ -554,7 +554,7 @@ Partial Class FrmKasaFis
         Me.tabDuzenlemeBilgileri.Controls.Add(Me.txtkasfiskontrolaciklama)
         Me.tabDuzenlemeBilgileri.Controls.Add(Me.txtkasfishazaciklama)
         Me.tabDuzenlemeBilgileri.Controls.Add(Me.txtkasfishaztar)
-        Me.tabDuzenlemeBilgileri.Controls.Add(Me.txtkasfiskontoltar)
+        Me.tabDuzenlemeBilgileri.Controls.Add(Me.txtkasfiskontroltar)
         Me.tabDuzenlemeBilgileri.Controls.Add(Me.txtkasfisonaytar)
         Me.tabDuzenlemeBilgileri.Controls.Add(Me.txtkasfisonaykod)
         Me.tabDuzenlemeBilgileri.Controls.Add(Me.txtkasfiskontrolkod)
@@ -640,16 +640,16 @@ Partial Class FrmKasaFis
         Me.txtkasfishaztar.Size = New System.Drawing.Size(160, 20)
         Me.txtkasfishaztar.TabIndex = 36
         '
-        'txtkasfiskontoltar
+        'txtkasfiskontroltar
         '
-        Me.txtkasfiskontoltar.EditValue = Nothing
-        Me.txtkasfiskontoltar.Location = New System.Drawing.Point(216, 54)
-        Me.txtkasfiskontoltar.Name = "txtkasfiskontoltar"
-        Me.txtkasfiskontoltar.Properties.AutoHeight = False
+        Me.txtkasfiskontroltar.EditValue = Nothing
+        Me.txtkasfiskontroltar.Location = New System.Drawing.Point(216, 54)
+        Me.txtkasfiskontroltar.Name = "txtkasfiskontroltar"
+        Me.txtkasfiskontroltar.Properties.AutoHeight = False
         EditorButtonImageOptions20.Image = CType(resources.GetObject("EditorButtonImageOptions20.Image"), System.Drawing.Image)
-        Me.txtkasfiskontoltar.Properties.Buttons.AddRange(New DevExpress.XtraEditors.Controls.EditorButton() {New DevExpress.XtraEditors.Controls.EditorButton(CType(0, DevExpress.XtraEditors.Controls.ButtonPredefines), "", -1, True, True, False, EditorButtonImageOptions20, New DevExpress.Utils.KeyShortcut(System.Windows.Forms.Keys.None), SerializableAppearanceObject57, SerializableAppearanceObject58, SerializableAppearanceObject59, SerializableAppearanceObject60, "", Nothing, Nothing, DevExpress.Utils.ToolTipAnchor.[Default])})
-        Me.txtkasfiskontoltar.Properties.CalendarTimeEditing = DevExpress.Utils.DefaultBoolean.[True]
-        Me.txtkasfiskontoltar.Properties.CalendarTimeProperties.Buttons.AddRange(New DevExpress.XtraEditors.Controls.EditorButton() {New DevExpress.XtraEditors.Controls.EditorButton(CType(DevExpress.XtraEditors.Controls.ButtonPredefines.Combo, DevExpress.XtraEditors.Controls.ButtonPredefines))})
-        Me.txtkasfiskontoltar.Properties.CalendarTimeProperties.DisplayFormat.FormatString = "d"
+        Me.txtkasfiskontroltar.Properties.Buttons.AddRange(New DevExpress.XtraEditors.Controls.EditorButton() {New DevExpress.XtraEditors.Controls.EditorButton(CType(0, DevExpress.XtraEditors.Controls.ButtonPredefines), "", -1, True, True, False, EditorButtonImageOptions20, New DevExpress.Utils.KeyShortcut(System.Windows.Forms.Keys.None), SerializableAppearanceObject57, SerializableAppearanceObject58, SerializableAppearanceObject59, SerializableAppearanceObject60, "", Nothing, Nothing, DevExpress.Utils.ToolTipAnchor.[Default])})
+        Me.txtkasfiskontroltar.Properties.CalendarTimeEditing = DevExpress.Utils.DefaultBoolean.[True]
+        Me.txtkasfiskontroltar.Properties.CalendarTimeProperties.Buttons.AddRange(New DevExpress.XtraEditors.Controls.EditorButton() {New DevExpress.XtraEditors.Controls.EditorButton(CType(DevExpress.XtraEditors.Controls.ButtonPredefines.Combo, DevExpress.XtraEditors.Controls.ButtonPredefines))})
+        Me.txtkasfiskontroltar.Properties.CalendarTimeProperties.DisplayFormat.FormatString = "d"
     End Sub
 End Class

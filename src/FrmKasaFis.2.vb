@@ -35,7 +35,7 @@ Partial Public Class FrmKasaFis
         dttoplam.Columns.Add("BORC", GetType(Decimal))
         dttoplam.Columns.Add("ALACAK", GetType(Decimal))
     End Sub
-    Private Sub BarButtonItem4_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles btnKapat.ItemClick
+    Private Sub btnKapat_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles btnKapat.ItemClick
         Try
             Me.Close()
         Catch ex As Exception
@@ -63,7 +63,7 @@ Partial Public Class FrmKasaFis
         End Try
     End Sub
 
-    Private Sub frm_finans_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub frm_kasfis_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         Try
             ' Baglan is one connection shared by every handler, built from Command's connection
             ' string. It is reset here before opening.
@@ -307,7 +307,7 @@ WHERE (KASKOD + ' ' + KASADI ) LIKE '%'+ @kod +'%'"
     End Sub
     Private Sub txtfishaztar_ButtonClick(sender As Object, e As ButtonPressedEventArgs) Handles txtkasfishaztar.ButtonClick, _
         txtkasfisonaytar.ButtonClick, _
-        txtkasfiskontoltar.ButtonClick
+        txtkasfiskontroltar.ButtonClick
         Try
 
         Catch ex As Exception

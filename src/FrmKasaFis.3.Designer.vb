@@ -80,16 +80,16 @@ Partial Public Class FrmKasaFis
         Dim SerializableAppearanceObject118 As DevExpress.Utils.SerializableAppearanceObject = New DevExpress.Utils.SerializableAppearanceObject()
         Dim SerializableAppearanceObject119 As DevExpress.Utils.SerializableAppearanceObject = New DevExpress.Utils.SerializableAppearanceObject()
         Dim SerializableAppearanceObject120 As DevExpress.Utils.SerializableAppearanceObject = New DevExpress.Utils.SerializableAppearanceObject()
-        Me.txtkasfiskontoltar.Properties.CalendarTimeProperties.DisplayFormat.FormatType = DevExpress.Utils.FormatType.DateTime
-        Me.txtkasfiskontoltar.Properties.CalendarTimeProperties.EditFormat.FormatString = "d"
-        Me.txtkasfiskontoltar.Properties.CalendarTimeProperties.EditFormat.FormatType = DevExpress.Utils.FormatType.DateTime
-        CType(Me.txtkasfiskontoltar.Properties.CalendarTimeProperties, DevExpress.XtraEditors.Repository.RepositoryItemTextEdit).UseMaskAsDisplayFormat = True
-        Me.txtkasfiskontoltar.Properties.CalendarView = DevExpress.XtraEditors.Repository.CalendarView.Vista
-        Me.txtkasfiskontoltar.Properties.MaskSettings.Set("mask", "d")
-        CType(Me.txtkasfiskontoltar.Properties, DevExpress.XtraEditors.Repository.RepositoryItemTextEdit).UseMaskAsDisplayFormat = True
-        Me.txtkasfiskontoltar.Properties.VistaDisplayMode = DevExpress.Utils.DefaultBoolean.[False]
-        Me.txtkasfiskontoltar.Size = New System.Drawing.Size(160, 20)
-        Me.txtkasfiskontoltar.TabIndex = 37
+        Me.txtkasfiskontroltar.Properties.CalendarTimeProperties.DisplayFormat.FormatType = DevExpress.Utils.FormatType.DateTime
+        Me.txtkasfiskontroltar.Properties.CalendarTimeProperties.EditFormat.FormatString = "d"
+        Me.txtkasfiskontroltar.Properties.CalendarTimeProperties.EditFormat.FormatType = DevExpress.Utils.FormatType.DateTime
+        CType(Me.txtkasfiskontroltar.Properties.CalendarTimeProperties, DevExpress.XtraEditors.Repository.RepositoryItemTextEdit).UseMaskAsDisplayFormat = True
+        Me.txtkasfiskontroltar.Properties.CalendarView = DevExpress.XtraEditors.Repository.CalendarView.Vista
+        Me.txtkasfiskontroltar.Properties.MaskSettings.Set("mask", "d")
+        CType(Me.txtkasfiskontroltar.Properties, DevExpress.XtraEditors.Repository.RepositoryItemTextEdit).UseMaskAsDisplayFormat = True
+        Me.txtkasfiskontroltar.Properties.VistaDisplayMode = DevExpress.Utils.DefaultBoolean.[False]
+        Me.txtkasfiskontroltar.Size = New System.Drawing.Size(160, 20)
+        Me.txtkasfiskontroltar.TabIndex = 37
         Me.txtkasfisonaytar.EditValue = Nothing
         Me.txtkasfisonaytar.Location = New System.Drawing.Point(216, 80)
         Me.txtkasfisonaytar.Name = "txtkasfisonaytar"

@@ -60,25 +60,25 @@ Partial Public Class FrmKasaFis
             Dim DetayLineNo As Integer = 0
             Dim MuhLineNo As Integer = 0
             Dim MuhDetayLineNo As Integer = 0
-            Dim KasTaribi As Date = Nothing
-            Dim MuhTaribi As Date = Nothing
+            Dim KasTarihi As Date = Nothing
+            Dim MuhTarihi As Date = Nothing
 
             ' The text is compared with the number 38, so VB converts it numerically. Only
             ' vouchers whose source module is 38 are saved from this screen, and any other source
             ' is refused before any other check.
-            If txtkasfiskaynak.Text.ToString.Trim <> 38 Then
+            If txtkasfiskaynak.Text.Trim <> Enums.Moduller.KasaFis Then
                 Msg.Mesaj("Kaynak Modül Kasa Değildir. " & vbCrLf & "Kayıt İşlemi Yapılamaz..", True)
                 Exit Sub
             End If
 
-            If txtkasfisrefno.Text.ToString.Trim = "" Or txtkasfisrefno.Text.ToString.Trim = "0" Then
+            If txtkasfisrefno.Text.Trim = "" Or txtkasfisrefno.Text.Trim = "0" Then
             Else
                 YeniFlag = False
 
                 ' An existing voucher can only be saved by a user whose level number is not
                 ' greater than the level stored on the voucher. After a successful save, that
                 ' field is set to the saving user's level.
-                If Not (KulSevNo > CInt(txtkasfissevno.Text.ToString.Trim)) Then
+                If Not (KulSevNo > CInt(txtkasfissevno.Text.Trim)) Then
 
                 Else
                     Msg.Mesaj(Msg.Seviye, True)
@@ -158,7 +158,7 @@ Partial Public Class FrmKasaFis
                     MuhRefNo = SelectCmdRead("KASFISMUHREFNO").ToString.Trim
                     KarsiRefNo = SelectCmdRead("KASFISKARREFNO").ToString.Trim
                     CarRefNo = SelectCmdRead("KASFISTOPCARREFNO").ToString.Trim
-                    KasTaribi = SelectCmdRead("KASFISTAR").ToString
+                    KasTarihi = SelectCmdRead("KASFISTAR").ToString
                     SelectCmdRead.Close()
                 Else
                     SelectCmdRead.Close()
@@ -168,8 +168,8 @@ Partial Public Class FrmKasaFis
                 End If
 
             Else
-                KasTaribi = CDate(txtkasfistar.EditValue)
-                MuhTaribi = CDate(txtkasfistar.EditValue)
+                KasTarihi = CDate(txtkasfistar.EditValue)
+                MuhTarihi = CDate(txtkasfistar.EditValue)
             End If
 
             Dim ListCount As Integer = 0
@@ -218,32 +218,32 @@ Partial Public Class FrmKasaFis
                     ' only when the row leaves it empty. The same pattern applies to the counter
                     ' desk lookup below.
                     SelectCmd.Parameters.AddWithValue("@KasKod", If(KasKod <> "", KasKod, txtkasfiskod.Text.Trim))
-                    Dim [ReadCmd] As SqlDataReader = SelectCmd.ExecuteReader
-                    If [ReadCmd].Read Then
-                        Dim KasTarKont As Integer = [ReadCmd]("KASTARKONT").ToString.Trim
-                        Dim KasMuhKod As String = [ReadCmd]("KASMUHKODU").ToString.Trim
+                    Dim ReadCmd As SqlDataReader = SelectCmd.ExecuteReader
+                    If ReadCmd.Read Then
+                        Dim KasTarKont As Integer = ReadCmd("KASTARKONT").ToString.Trim
+                        Dim KasMuhKod As String = ReadCmd("KASMUHKODU").ToString.Trim
 
                         ' A work flag of "0" means the desk card is closed, and it cannot take new
                         ' movements.
-                        If [ReadCmd]("KASCALFLAG").ToString.Trim = "0" Then
+                        If ReadCmd("KASCALFLAG").ToString.Trim = "0" Then
                             Msg.Mesaj("Belirtmiş Olduğunuz Kasa Kartı Çalışma Durumu Kapalı ...(" & If(KasKod <> "", KasKod, txtkasfiskod.Text.Trim) & ")", True)
                             XtraTabControl1.SelectedTabPage = tabFisBilgileri
                             Exit Sub
                         End If
 
-                        ' The desk's date control is applied to KasTaribi. For an existing voucher
+                        ' The desk's date control is applied to KasTarihi. For an existing voucher
                         ' this is the stored date, not the date currently in the form.
-                        If Control.KasaCalisma(KasTarKont, KasTaribi) = False Then
+                        If Control.KasaCalisma(KasTarKont, KasTarihi) = False Then
                             Exit Sub
                         End If
 
-                        [ReadCmd].Close()
+                        ReadCmd.Close()
                         ' The desk's ledger account is stored in KASHAREKCHAR1. The ledger checks
                         ' further down read it back from there, so this column must be filled
                         ' before that loop runs.
                         GridViewKasaFisHar.SetRowCellValue(i, "KASHAREKCHAR1", KasMuhKod)
                     Else
-                        [ReadCmd].Close()
+                        ReadCmd.Close()
                         If Con.State = ConnectionState.Open Then Con.Close()
 
                         XtraTabControl1.SelectedTabPage = tabFisBilgileri
@@ -273,26 +273,26 @@ Partial Public Class FrmKasaFis
                         SelectCmd.CommandText = "select top 1 KASKOD,KASCALFLAG,KASTARKONT,KASMUHKODU " & vbCrLf &
                                                 "from " & SirketName & "..KASAKART WITH(NOLOCK) WHERE KASKOD=@KasKod"
                         SelectCmd.Parameters.AddWithValue("@KasKod", If(KasKarsiKod <> "", KasKarsiKod, txtKasFisKarKod.Text.Trim))
-                        [ReadCmd] = SelectCmd.ExecuteReader
-                        If [ReadCmd].Read Then
-                            Dim KasTarKont As Integer = [ReadCmd]("KASTARKONT").ToString.Trim
-                            Dim KasMuhKod As String = [ReadCmd]("KASMUHKODU").ToString.Trim
+                        ReadCmd = SelectCmd.ExecuteReader
+                        If ReadCmd.Read Then
+                            Dim KasTarKont As Integer = ReadCmd("KASTARKONT").ToString.Trim
+                            Dim KasMuhKod As String = ReadCmd("KASMUHKODU").ToString.Trim
 
-                            If [ReadCmd]("KASCALFLAG").ToString.Trim = "0" Then
+                            If ReadCmd("KASCALFLAG").ToString.Trim = "0" Then
                                 Msg.Mesaj("Belirtmiş Olduğunuz Karşı Kasa Kartı Çalışma Durumu Kapalı ...(" & If(KasKarsiKod <> "", KasKarsiKod, txtKasFisKarKod.Text.Trim) & ")", True)
                                 XtraTabControl1.SelectedTabPage = tabFisBilgileri
                                 Exit Sub
                             End If
 
 
-                            If Control.KasaCalisma(KasTarKont, KasTaribi) = False Then Exit Sub
+                            If Control.KasaCalisma(KasTarKont, KasTarihi) = False Then Exit Sub
 
-                            [ReadCmd].Close()
+                            ReadCmd.Close()
                             ' The counter desk's ledger account goes into KASHAREKCHAR2, which the
                             ' ledger checks read back in the same way as KASHAREKCHAR1.
                             GridViewKasaFisHar.SetRowCellValue(i, "KASHAREKCHAR2", KasMuhKod)
                         Else
-                            [ReadCmd].Close()
+                            ReadCmd.Close()
                             If Con.State = ConnectionState.Open Then Con.Close()
                             XtraTabControl1.SelectedTabPage = tabFisBilgileri
                             Msg.Mesaj("Karşı Kasa Kartı Tabloda Kayıtlı Değil ...(" & If(KasKarsiKod <> "", KasKarsiKod, txtKasFisKarKod.Text.Trim) & ")", True)
@@ -305,17 +305,17 @@ Partial Public Class FrmKasaFis
                         GridViewKasaFisHar.SetRowCellValue(i, "KASHAREKCHAR2", MuhKod)
                         If IslemTipNo <> "" And MuhKod = "" And CarKod = "" And MuhasebeFlag Then
 
-                            [ReadCmd].Close()
+                            ReadCmd.Close()
                             SelectCmd.Parameters.Clear()
                             SelectCmd.CommandText = "SELECT TOP 1 CMGMUHKOD from " & vbCrLf &
                                         "" & SirketName & "..CARMUHGRUP WHERE CMGGRUPKOD=@GrupKod AND CMGISLEMNO=@IslemNo AND " & vbCrLf &
                                         "CMGGCFLAG='" & If(BorcTutar > 0, 2, 1) & "' AND CMGCSKENDIFLAG=0 AND CMGIADEFLAG=0"
                             SelectCmd.Parameters.AddWithValue("@GrupKod", TxtGrupKod.Text.Trim)
                             SelectCmd.Parameters.AddWithValue("@IslemNo", IslemTipNo)
-                            [ReadCmd] = SelectCmd.ExecuteReader
-                            If [ReadCmd].Read Then
-                                GridViewKasaFisHar.SetRowCellValue(i, "KASHAREKCHAR2", [ReadCmd]("CMGMUHKOD").ToString.Trim)
-                                [ReadCmd].Close()
+                            ReadCmd = SelectCmd.ExecuteReader
+                            If ReadCmd.Read Then
+                                GridViewKasaFisHar.SetRowCellValue(i, "KASHAREKCHAR2", ReadCmd("CMGMUHKOD").ToString.Trim)
+                                ReadCmd.Close()
                             Else
                                 Msg.Mesaj("Lütfen Muhasebe Hesabı Belirtiniz ...", True)
                                 GridViewKasaFisHar.FocusedRowHandle = i
@@ -355,11 +355,11 @@ Partial Public Class FrmKasaFis
                         SelectCmd.Parameters.Clear()
                         SelectCmd.CommandText = "SELECT top 1 CARCALFLAG,CARUYARI FROM " & SirketName & "..CARKART WITH(NOLOCK) WHERE CARKOD=@CarKod"
                         SelectCmd.Parameters.AddWithValue("@CarKod", CarKod)
-                        [ReadCmd] = SelectCmd.ExecuteReader
-                        If [ReadCmd].Read Then
+                        ReadCmd = SelectCmd.ExecuteReader
+                        If ReadCmd.Read Then
                             ' A closed customer card blocks the save. A warning text on an active
                             ' card is only shown and does not stop the save.
-                            If [ReadCmd]("CARCALFLAG").ToString.Trim = "0" Then
+                            If ReadCmd("CARCALFLAG").ToString.Trim = "0" Then
                                 GridViewKasaFisHar.FocusedColumn = GridViewKasaFisHar.Columns("KASHARCARKOD")
                                 GridViewKasaFisHar.FocusedRowHandle = i
                                 If Con.State = ConnectionState.Open Then Con.Close()
@@ -367,10 +367,10 @@ Partial Public Class FrmKasaFis
                                 Exit Sub
                             Else
 
-                                Dim Uyari As String = [ReadCmd]("CARUYARI").ToString.Trim
+                                Dim Uyari As String = ReadCmd("CARUYARI").ToString.Trim
                                 If Uyari <> "" Then Msg.Mesaj(Uyari, False)
 
-                                [ReadCmd].Close()
+                                ReadCmd.Close()
                                 ' CariCount counts rows whose customer card exists and is active.
                                 ' The customer voucher type is only checked when this count is at
                                 ' least one.
@@ -378,7 +378,7 @@ Partial Public Class FrmKasaFis
 
                             End If
                         Else
-                            [ReadCmd].Close()
+                            ReadCmd.Close()
                             If Msg.Sor("(" & CarKod & ") Belirtmiş Olduğunuz Cari Kartı Tabloda Kayıtlı Değil." & vbCrLf &
                                        "Bu Durumda Cari Bağlantısı Yapılmaz." & vbCrLf &
                                        "Yinede Kasa Fişi Kayıt İşlemine Devam Etmek İstediğinizden Emin misiniz ...", True) = Windows.Forms.DialogResult.OK Then
@@ -722,7 +722,7 @@ Partial Public Class FrmKasaFis
                                  .KASFISOZKOD3 = txtkasfisozkod3.Text.Trim,
                                  .KASFISTIPI = TipFis.KASFTNO,
                                  .KASFISONAYKOD = txtkasfisonaykod.Text.Trim,
-                                 .KASFISKONTTAR = Cv.StringToDate(txtkasfiskontoltar.EditValue),
+                                 .KASFISKONTTAR = Cv.StringToDate(txtkasfiskontroltar.EditValue),
                                  .KASFISONAYNOT = txtkasfisonayaciklama.Text.Trim,
                                  .KASFISTAR = Cv.StringToDate(txtkasfistar.EditValue),
                                  .KASFISONAYTAR = Cv.StringToDate(txtkasfisonaytar.EditValue),

@@ -33,7 +33,7 @@ Partial Public Class FrmKasaFis
                 ' WHERE 0=1 returns no rows, only the KASAHAR columns plus the two computed debit
                 ' and credit columns. The grid then binds to the same column names that a loaded
                 ' voucher uses.
-                com.CommandText = "select TOP 1 *,cast(0 as numeric(28,9)) as KASHARBORC," & Chr(13) & Chr(10) & "cast(0 as numeric(28,9)) as KASHARALACAK FROM " & Islemler.SirketName & "..KASAHAR WITH(NOLOCK) WHERE 0=1"
+                com.CommandText = "select TOP 1 *,cast(0 as numeric(28,9)) as KASHARBORC," & vbCrLf & "cast(0 as numeric(28,9)) as KASHARALACAK FROM " & Islemler.SirketName & "..KASAHAR WITH(NOLOCK) WHERE 0=1"
                 Dim Adtr As New SqlDataAdapter(com)
                 Dim Datatable As New DataTable
                 Adtr.Fill(Datatable)
@@ -67,7 +67,7 @@ Partial Public Class FrmKasaFis
             txtkasfisaciklama2.Text = Obredex.Params.ParamList.Kasa.KFisAciklamaOnDegerAciklama2
             txtkasfisaciklama3.Text = Obredex.Params.ParamList.Kasa.KFisAciklamaOnDegerAciklama3
             txtkasfishaztar.EditValue = Nothing
-            txtkasfiskontoltar.EditValue = Nothing
+            txtkasfiskontroltar.EditValue = Nothing
             txtkasfisonaytar.EditValue = Nothing
             txtkasfishazaciklama.Text = ""
             txtkasfiskontrolaciklama.Text = ""
@@ -153,7 +153,7 @@ Partial Public Class FrmKasaFis
                 txtkasfishaztar.EditValue = If(CDate(Dr.Item("KASFISHAZTAR").ToString).Year = 1900, "", CDate(Dr.Item("KASFISHAZTAR").ToString))
                 txtkasfisisyeri.Text = Dr.Item("KASFISISYKOD").ToString.Trim
                 txtkasfismasmer.Text = Dr.Item("KASFISMASMER").ToString.Trim
-                txtkasfiskontoltar.EditValue = If(CDate(Dr.Item("KASFISKONTTAR").ToString).Year = 1900, "", CDate(Dr.Item("KASFISKONTTAR").ToString))
+                txtkasfiskontroltar.EditValue = If(CDate(Dr.Item("KASFISKONTTAR").ToString).Year = 1900, "", CDate(Dr.Item("KASFISKONTTAR").ToString))
                 txtkasfiskontrolaciklama.Text = Dr.Item("KASFISKONTNOT").ToString.Trim
                 txtkasfiskontrolkod.Text = Dr.Item("KASFISKONTKOD").ToString.Trim
                 txtkasfisonayaciklama.Text = Dr.Item("KASFISONAYNOT").ToString.Trim
@@ -192,7 +192,7 @@ Partial Public Class FrmKasaFis
                 ' The amount is split by direction. Flag 1 goes to the debit column and flag 2 to
                 ' the credit column, so an amount of 150 with flag 2 gives debit 0 and credit 150.
                 ' Any other flag gives 0 in both columns.
-                Com.CommandText = "select *," & Chr(13) & Chr(10) & "CASE WHEN KASHARGCFLAG=1 THEN KASHARTUTAR ELSE 0 END KASHARBORC," & Chr(13) & Chr(10) & "CASE WHEN KASHARGCFLAG=2 THEN KASHARTUTAR ELSE 0 END KASHARALACAK " & Chr(13) & Chr(10) & "from " & Islemler.SirketName & "..KASAHAR WHERE KASHARREFNO=@REFNO ORDER BY KASHARSIRANO ASC"
+                Com.CommandText = "select *," & vbCrLf & "CASE WHEN KASHARGCFLAG=1 THEN KASHARTUTAR ELSE 0 END KASHARBORC," & vbCrLf & "CASE WHEN KASHARGCFLAG=2 THEN KASHARTUTAR ELSE 0 END KASHARALACAK " & vbCrLf & "from " & Islemler.SirketName & "..KASAHAR WHERE KASHARREFNO=@REFNO ORDER BY KASHARSIRANO ASC"
                 Com.Parameters.Clear()
                 Com.Parameters.AddWithValue("@REFNO", kasfisrefno)
                 Dim Adtr As New SqlDataAdapter(Com)
@@ -227,10 +227,8 @@ Partial Public Class FrmKasaFis
     ''' </summary>
     Public Sub indicator(sender As Object, e As DevExpress.XtraGrid.Views.Grid.RowIndicatorCustomDrawEventArgs)
         Try
-            Dim view As GridView = CType(sender, GridView)
             If e.Info.IsRowIndicator And e.RowHandle >= 0 Then
                 e.Info.DisplayText = (e.RowHandle + 1).ToString()
-                Dim disposeAppearance As Boolean = False
                 e.Appearance.TextOptions.HAlignment = DevExpress.Utils.HorzAlignment.Near
             End If
         Catch ex As Exception
@@ -244,7 +242,7 @@ Partial Public Class FrmKasaFis
         Try
             ' History exists only for a saved voucher, so nothing opens while the reference is
             ' empty or "0".
-            If txtkasfisrefno.Text.ToString.Trim = "" Or txtkasfisrefno.Text.ToString.Trim = "0" Then
+            If txtkasfisrefno.Text.Trim = "" Or txtkasfisrefno.Text.Trim = "0" Then
                 Exit Sub
             End If
             Dim Bilgi = New FrmKayitBilgi(Moduller.KasaFis, RefTip.Asil, txtkasfisrefno.Text.Trim)
@@ -277,13 +275,12 @@ Partial Public Class FrmKasaFis
             If (txtkasfisrefno.Text.Trim = "" Or txtkasfisrefno.Text.Trim = "0") And (txtkasfiskarsirefno.Text.Trim = "" Or txtkasfiskarsirefno.Text.Trim = "0") Then Exit Sub
             Dim tr As SqlTransaction
 
-            Dim kasfisrefno As String = ""
 
 
             ' Deletion is refused unless one of these fields holds the cash-voucher module code.
             If txtkasfiskaynak.Text.Trim = modullerkodu.KasaFis Or txtkasfiskarsirefno.Text.Trim = modullerkodu.KasaFis Then
             Else
-                Msg.Mesaj("Kaynak Modül Kasa Değildir " & Chr(13) + Chr(10) & "Fiş Silinemez ...", True)
+                Msg.Mesaj("Kaynak Modül Kasa Değildir " & vbCrLf & "Fiş Silinemez ...", True)
                 Exit Sub
             End If
 
@@ -293,25 +290,25 @@ Partial Public Class FrmKasaFis
                 Msg.Mesaj("Kullanıcı Yetki Hatası ...", True)
                 Exit Sub
             End If
-            Com.CommandText = "DECLARE @FISREFNO INT, @EDEFYIL int," & Chr(13) & Chr(10) &
-                    "                    @EDEFAY int," & Chr(13) & Chr(10) &
-                    "                    @FISYIL int," & Chr(13) & Chr(10) &
-                    "                    @FISAY int" & Chr(13) & Chr(10) &
-                    "                    DECLARE @SONUC AS INT SET @SONUC=0" & Chr(13) & Chr(10) &
-                    "                    SET @FISREFNO=@KARSIREFNO" & Chr(13) & Chr(10) &
-                    "                    SELECT @EDEFYIL=ISNULL(MAX(EDEFYIL),0) FROM " & Islemler.SirketName & "..EDEFTER" & Chr(13) & Chr(10) &
-                    "                    SELECT @EDEFAY=ISNULL(MAX(EDEFAY),0) FROM " & Islemler.SirketName & "..EDEFTER WHERE EDEFYIL=@EDEFYIL" & Chr(13) & Chr(10) &
-                    "                    SELECT @FISYIL=YEAR(KASFISTAR),@FISAY=MONTH(KASFISTAR) FROM " & Islemler.SirketName & "..KASAFIS WHERE KASFISREFNO=@FISREFNO" & Chr(13) & Chr(10) &
-                    "                    IF (@EDEFYIL=0 OR @EDEFAY=0) BEGIN" & Chr(13) & Chr(10) &
-                    "                    SET @SONUC=1" & Chr(13) & Chr(10) &
-                    "                    END " & Chr(13) & Chr(10) &
-                    "                    ELSE BEGIN" & Chr(13) & Chr(10) &
-                    "                    IF @FISYIL*100+@FISAY<=@EDEFYIL*100+@EDEFAY BEGIN" & Chr(13) & Chr(10) &
-                    "                    SET @SONUC=0" & Chr(13) & Chr(10) &
-                    "                    END " & Chr(13) & Chr(10) &
-                    "                    ELSE " & Chr(13) & Chr(10) &
-                    "                    BEGIN SET @SONUC=1  END" & Chr(13) & Chr(10) &
-                    "                    END " & Chr(13) & Chr(10) &
+            Com.CommandText = "DECLARE @FISREFNO INT, @EDEFYIL int," & vbCrLf &
+                    "                    @EDEFAY int," & vbCrLf &
+                    "                    @FISYIL int," & vbCrLf &
+                    "                    @FISAY int" & vbCrLf &
+                    "                    DECLARE @SONUC AS INT SET @SONUC=0" & vbCrLf &
+                    "                    SET @FISREFNO=@KARSIREFNO" & vbCrLf &
+                    "                    SELECT @EDEFYIL=ISNULL(MAX(EDEFYIL),0) FROM " & Islemler.SirketName & "..EDEFTER" & vbCrLf &
+                    "                    SELECT @EDEFAY=ISNULL(MAX(EDEFAY),0) FROM " & Islemler.SirketName & "..EDEFTER WHERE EDEFYIL=@EDEFYIL" & vbCrLf &
+                    "                    SELECT @FISYIL=YEAR(KASFISTAR),@FISAY=MONTH(KASFISTAR) FROM " & Islemler.SirketName & "..KASAFIS WHERE KASFISREFNO=@FISREFNO" & vbCrLf &
+                    "                    IF (@EDEFYIL=0 OR @EDEFAY=0) BEGIN" & vbCrLf &
+                    "                    SET @SONUC=1" & vbCrLf &
+                    "                    END " & vbCrLf &
+                    "                    ELSE BEGIN" & vbCrLf &
+                    "                    IF @FISYIL*100+@FISAY<=@EDEFYIL*100+@EDEFAY BEGIN" & vbCrLf &
+                    "                    SET @SONUC=0" & vbCrLf &
+                    "                    END " & vbCrLf &
+                    "                    ELSE " & vbCrLf &
+                    "                    BEGIN SET @SONUC=1  END" & vbCrLf &
+                    "                    END " & vbCrLf &
                     "                    select @SONUC"
             Com.Parameters.AddWithValue("@KARSIREFNO", txtkasfisrefno.Text.Trim)
             ' A result of "0" blocks the delete with the e-ledger message: the voucher's month is on or

@@ -155,11 +155,11 @@ Partial Public Class FrmKasaFis
     End Sub
     Private Sub secozkod_ButtonClick(sender As Object, e As ButtonPressedEventArgs) Handles secozkod.ButtonClick
         Try
-            Dim ListTest = New FrmListOzkod(ObredexCommon.Obredex.Enums.Nesneler.KasaHar, Moduller.Kasa)
+            Dim _Form = New FrmListOzkod(ObredexCommon.Obredex.Enums.Nesneler.KasaHar, Moduller.Kasa)
 
-            If ListTest.ShowDialog = Windows.Forms.DialogResult.OK Then
+            If _Form.ShowDialog = Windows.Forms.DialogResult.OK Then
                 ' Only the first selected item is used.
-                GridViewKasaFisHar.SetFocusedRowCellValue("KASHAROZKOD", ListTest.Result(0).OzKod)
+                GridViewKasaFisHar.SetFocusedRowCellValue("KASHAROZKOD", _Form.Result(0).OzKod)
             End If
         Catch ex As Exception
             Msg.Hata(ex)

@@ -15,7 +15,7 @@ Partial Class FrmKasaFis
     Friend WithEvents txtkasfiskontrolaciklama As DevExpress.XtraEditors.TextEdit
     Friend WithEvents txtkasfishazaciklama As DevExpress.XtraEditors.TextEdit
     Friend WithEvents txtkasfishaztar As DevExpress.XtraEditors.DateEdit
-    Friend WithEvents txtkasfiskontoltar As DevExpress.XtraEditors.DateEdit
+    Friend WithEvents txtkasfiskontroltar As DevExpress.XtraEditors.DateEdit
     Friend WithEvents txtkasfisonaytar As DevExpress.XtraEditors.DateEdit
     Friend WithEvents txtkasfisonaykod As DevExpress.XtraEditors.ButtonEdit
     Friend WithEvents txtkasfiskontrolkod As DevExpress.XtraEditors.ButtonEdit

@@ -30,25 +30,25 @@ Partial Public Class FrmKasaFis
 								"CASE WHEN CARMUHKODU='' THEN CAREKCHAR1 ELSE CARMUHKODU END MUHKOD" + vbCrLf + _
 								"FROM " + SirketName + "..CARKART WITH(NOLOCK) WHERE CARKOD=@CarKod"
 			oSQL.Parameters.AddWithValue("@CarKod", If(Replace(CarKod, "*", "%"), ""))
-			Dim oREader As SqlDataReader = oSQL.ExecuteReader
+			Dim oReader As SqlDataReader = oSQL.ExecuteReader
 			Dim Muhkod As String = ""
 
-			If oREader.Read Then
+			If oReader.Read Then
 				' Kolonbekle is True only while the code and title cells are written. It is reset
 				' before the account code is set and again in the catch, so an exception cannot
 				' leave it set.
 				Kolonbekle = True
-				GridViewKasaFisHar.SetFocusedRowCellValue("KASHARCARKOD", oREader("CARKOD").ToString.Trim)
-				GridViewKasaFisHar.SetFocusedRowCellValue("KASHARCARUNVAN", oREader("CARUNVAN").ToString.Trim)
+				GridViewKasaFisHar.SetFocusedRowCellValue("KASHARCARKOD", oReader("CARKOD").ToString.Trim)
+				GridViewKasaFisHar.SetFocusedRowCellValue("KASHARCARUNVAN", oReader("CARUNVAN").ToString.Trim)
 				' MUHKOD is copied into a local because the reader is closed before the account
 				' code cell is written.
-				Muhkod = oREader("MUHKOD").ToString.Trim
+				Muhkod = oReader("MUHKOD").ToString.Trim
 				Kolonbekle = False
-				oREader.Close()
+				oReader.Close()
 				GridViewKasaFisHar.SetFocusedRowCellValue("KASHARMUHKOD", Muhkod)
 				If Baglan.State = ConnectionState.Open Then Baglan.Close()
 			Else
-				oREader.Close()
+				oReader.Close()
 				If Baglan.State = ConnectionState.Open Then Baglan.Close()
 			End If
 
@@ -86,8 +86,7 @@ Partial Public Class FrmKasaFis
 
 	Private Sub seccarkod_ButtonClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraEditors.Controls.ButtonPressedEventArgs) Handles seccarkod.ButtonClick
 		Try
-			Dim srctext As String = TryCast(TryCast(sender, ButtonEdit), TextEdit).Text.Trim
-			Dim txtname As String = TryCast(TryCast(sender, ButtonEdit), System.Windows.Forms.Control).Name
+			Dim srctext As String = TryCast(sender, ButtonEdit).Text.Trim
 
 			Dim x As New ObredexCariForms.FrmListCarKart(True)
 			x.txtAra.Text = srctext
@@ -97,8 +96,8 @@ Partial Public Class FrmKasaFis
 				Dim CarKod As String = x.Result(0).CarKod
 				Dim UnvanTamami As String = x.Result(0).Unvan1
 
-				GridViewKasaFisHar.SetFocusedRowCellValue("KASHARCARKOD", CarKod.ToString)
-				GridViewKasaFisHar.SetFocusedRowCellValue("KASHARCARUNVAN", UnvanTamami.ToString)
+				GridViewKasaFisHar.SetFocusedRowCellValue("KASHARCARKOD", CarKod)
+				GridViewKasaFisHar.SetFocusedRowCellValue("KASHARCARUNVAN", UnvanTamami)
 
 			End If
 
@@ -226,9 +225,9 @@ Partial Public Class FrmKasaFis
 								"WHERE CARFISREFNO IN (select CARFISREFNO FROM " + SirketName + ".." + _
 								"CARFIS WITH(NOLOCK) WHERE CARFISTOPREFNO=@TopRefNo)"
 			oSQL.Parameters.AddWithValue("@TopRefNo", txtkasfistopcarrefno.Text.Trim)
-			Dim rakrefno As Integer = oSQL.ExecuteScalar
+			Dim sayi As Integer = oSQL.ExecuteScalar
 			If Baglan.State = ConnectionState.Open Then Baglan.Close()
-			If rakrefno < 1 Then
+			If sayi < 1 Then
 				Exit Sub
 			End If
 
@@ -356,7 +355,7 @@ Partial Public Class FrmKasaFis
 	''' largest at or above it. For example, with refs 10 to 90 and 50 loaded, First gives 10 and
 	''' Last gives 90.
 	''' </summary>
-	Private Sub BarButtonItem5_ItemClick_1(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles btnOnceki.ItemClick, btnSonraki.ItemClick, btnSon.ItemClick, btnIlk.ItemClick
+	Private Sub btnOnceki_ItemClick(ByVal sender As System.Object, ByVal e As DevExpress.XtraBars.ItemClickEventArgs) Handles btnOnceki.ItemClick, btnSonraki.ItemClick, btnSon.ItemClick, btnIlk.ItemClick
 
 		Try
 
@@ -368,18 +367,18 @@ Partial Public Class FrmKasaFis
 			oSQL.Connection = Baglan
 			Dim FisRefNo As Integer
 
-			If e.Item.Name.ToString = btnOnceki.Name Then
+			If e.Item.Name = btnOnceki.Name Then
 				oSQL.CommandText = "select TOP 1 KASFISREFNO from " + SirketName + "..KASAFIS WITH(NOLOCK) " + _
 								   "WHERE KASFISREFNO<@RefNo " + _
 								   "AND KASFISTIPI=@FisTipi ORDER BY KASFISREFNO DESC"
-			ElseIf e.Item.Name.ToString.Trim = btnSonraki.Name Then
+			ElseIf e.Item.Name = btnSonraki.Name Then
 				oSQL.CommandText = "select TOP 1 KASFISREFNO from " + SirketName + "..KASAFIS WITH(NOLOCK) " + _
 								   "WHERE KASFISREFNO>@RefNo " + _
 								   "AND KASFISTIPI=@FisTipi ORDER BY KASFISREFNO asc"
-			ElseIf e.Item.Name.ToString.Trim = btnIlk.Name Then
+			ElseIf e.Item.Name = btnIlk.Name Then
 				oSQL.CommandText = "select TOP 1 KASFISREFNO from " + SirketName + "..KASAFIS WITH(NOLOCK) " + _
 								   "WHERE KASFISREFNO<=@RefNo ORDER BY KASFISREFNO ASC"
-			ElseIf e.Item.Name.ToString.Trim = btnSon.Name Then
+			ElseIf e.Item.Name = btnSon.Name Then
 				oSQL.CommandText = "select TOP 1 KASFISREFNO from " + SirketName + "..KASAFIS WITH(NOLOCK) " + _
 								   "WHERE KASFISREFNO>=@RefNo ORDER BY KASFISREFNO DESC"
 			End If
@@ -397,7 +396,7 @@ Partial Public Class FrmKasaFis
 				FisRefNo = oReader("KASFISREFNO").ToString.Trim
 				oReader.Close()
 				If Baglan.State = ConnectionState.Open Then Baglan.Close()
-				eski_kasa_fisi(FisRefNo.ToString.Trim)
+				eski_kasa_fisi(FisRefNo.ToString)
 			Else
 				oReader.Close()
 				If Baglan.State = ConnectionState.Open Then Baglan.Close()
@@ -532,7 +531,7 @@ Partial Public Class FrmKasaFis
 		End Try
 
 	End Sub
-	Private Sub txtkasfisad_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtkasfisevrakno3.TextChanged, txtkasfisevrakno2.TextChanged, txtKasFisKarKod.TextChanged, txtkasfiskod.TextChanged, txtkasfismasmer.TextChanged, txtkasfisisyeri.TextChanged, txtkasfisaciklama3.TextChanged, txtkasfisaciklama2.TextChanged, txtkasfisonayaciklama.TextChanged, txtkasfiskontrolaciklama.TextChanged, txtkasfishazaciklama.TextChanged, txtkasfishaztar.TextChanged, txtkasfiskontoltar.TextChanged, txtkasfisonaytar.TextChanged, txtkasfisonaykod.TextChanged, txtkasfiskontrolkod.TextChanged, txtkasfishazkod.TextChanged, txtkasfisdovtur.TextChanged, txtkasfisdovkod.TextChanged, txtkasfissevno.TextChanged, txtkasfistransrefno.TextChanged, txtkasfistranstar.TextChanged, txtkasfistopkasrefno.TextChanged, txtkasfismuhrefno.TextChanged, txtkasfistopcarrefno.TextChanged, txtkasfiskaynak.TextChanged, txtkasfiskarsirefno.TextChanged, txtkasfisdovtar.TextChanged, txtkasfistar.TextChanged, txtkasfisaciklama1.TextChanged, txtkasfisevrakno1.TextChanged, txtkasfisdovtutar.TextChanged, txtkasfisdovkur.TextChanged, txtkasfisad.TextChanged, txtKasFisKarAd.TextChanged
+	Private Sub txtkasfisad_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtkasfisevrakno3.TextChanged, txtkasfisevrakno2.TextChanged, txtKasFisKarKod.TextChanged, txtkasfiskod.TextChanged, txtkasfismasmer.TextChanged, txtkasfisisyeri.TextChanged, txtkasfisaciklama3.TextChanged, txtkasfisaciklama2.TextChanged, txtkasfisonayaciklama.TextChanged, txtkasfiskontrolaciklama.TextChanged, txtkasfishazaciklama.TextChanged, txtkasfishaztar.TextChanged, txtkasfiskontroltar.TextChanged, txtkasfisonaytar.TextChanged, txtkasfisonaykod.TextChanged, txtkasfiskontrolkod.TextChanged, txtkasfishazkod.TextChanged, txtkasfisdovtur.TextChanged, txtkasfisdovkod.TextChanged, txtkasfissevno.TextChanged, txtkasfistransrefno.TextChanged, txtkasfistranstar.TextChanged, txtkasfistopkasrefno.TextChanged, txtkasfismuhrefno.TextChanged, txtkasfistopcarrefno.TextChanged, txtkasfiskaynak.TextChanged, txtkasfiskarsirefno.TextChanged, txtkasfisdovtar.TextChanged, txtkasfistar.TextChanged, txtkasfisaciklama1.TextChanged, txtkasfisevrakno1.TextChanged, txtkasfisdovtutar.TextChanged, txtkasfisdovkur.TextChanged, txtkasfisad.TextChanged, txtKasFisKarAd.TextChanged
 		Try
 			' Any header field change marks the form as changed. This flag is only ever set here,
 			' never cleared.

@@ -25,7 +25,6 @@ Partial Public Class FrmKasaFis
         Try
             ' A focused row is required: with none, the cell value is Nothing, ToString throws,
             ' and the handler ends in Msg.Hata before any button state is changed.
-            Dim Har_Ist_No As String = GridViewKasaFisHar.GetFocusedRowCellValue("KASHARISTIPNO").ToString().Trim
             Dim Har_Secilen_Cari As String = GridViewKasaFisHar.GetFocusedRowCellValue("KASHARCARKOD").ToString().Trim
             Dim Kas_Secilen_Kasa As String = txtkasfiskod.Text.Trim
             Dim sec_karsikasa As String = txtKasFisKarKod.Text.Trim
@@ -121,7 +120,7 @@ Partial Public Class FrmKasaFis
 
             ' An empty or "0" ref number disables record info; btnKayitBilgi_ItemClick applies the
             ' same test before calling CInt.
-            If txtkasfisrefno.Text.ToString.Trim = "" Or txtkasfisrefno.Text.ToString.Trim = "0" Then
+            If txtkasfisrefno.Text.Trim = "" Or txtkasfisrefno.Text.Trim = "0" Then
                 btnKayitBilgi.Enabled = False
             Else
                 btnKayitBilgi.Enabled = True
@@ -168,8 +167,8 @@ Partial Public Class FrmKasaFis
         Try
             ' This guard keeps CInt from running on empty text; other non-numeric text still
             ' throws and is reported by Msg.Hata.
-            If txtkasfisrefno.Text.ToString.Trim = "" Or txtkasfisrefno.Text.ToString.Trim = "0" Then Exit Sub
-            Dim KayitBilgi As New ObredexForms.FrmKayitBilgi(Enums.Moduller.KASYONET, CInt(txtkasfisrefno.Text.ToString.Trim), "")
+            If txtkasfisrefno.Text.Trim = "" Or txtkasfisrefno.Text.Trim = "0" Then Exit Sub
+            Dim KayitBilgi As New ObredexForms.FrmKayitBilgi(Enums.Moduller.KASYONET, CInt(txtkasfisrefno.Text.Trim), "")
             KayitBilgi.ShowDialog()
         Catch ex As Exception
             Msg.Hata(ex)
@@ -223,16 +222,16 @@ Partial Public Class FrmKasaFis
             Baglan.Open()
             Dim Cmd As New SqlCommand
             Cmd.Connection = Baglan
-            Dim Satici As String = ""
+            Dim Alan As String = ""
             Select Case modul
                 Case Enums.Moduller.CARI
-                    Satici = "KASFISTOPCARREFNO"
+                    Alan = "KASFISTOPCARREFNO"
                 Case Enums.Moduller.MUHASEBE
-                    Satici = "KASFISMUHREFNO"
+                    Alan = "KASFISMUHREFNO"
             End Select
             ' The column name is concatenated, but it comes only from the fixed Case values above;
             ' the id itself is passed as a parameter.
-            Cmd.CommandText = "SELECT KASFISREFNO FROM " & Islemler.SirketName & "..KASAFIS WITH(NOLOCK) WHERE " & Satici & "=@ID"
+            Cmd.CommandText = "SELECT KASFISREFNO FROM " & Islemler.SirketName & "..KASAFIS WITH(NOLOCK) WHERE " & Alan & "=@ID"
             Cmd.Parameters.AddWithValue("@ID", CStr(id))
             ' With no matching voucher, ExecuteScalar returns Nothing and ToString throws; with
             ' several, only the first row's ref number is used.
@@ -271,13 +270,13 @@ Partial Public Class FrmKasaFis
             If Yetki.Kasa(Kasa.KasaDefteri, True) = False Then Exit Sub
             ' Unlike the menu check, this test and the code passed on are not trimmed.
             If txtkasfiskod.Text <> "" Then
-                Dim vbBdsf As New FrmKasaDefteri(txtkasfiskod.Text)
-                vbBdsf.KasaGetir(txtkasfiskod.Text)
+                Dim KasaDefteri As New FrmKasaDefteri(txtkasfiskod.Text)
+                KasaDefteri.KasaGetir(txtkasfiskod.Text)
                 ' The ledger is listed up to the current date because the date is set before Liste
                 ' runs.
-                vbBdsf.txtTarih.EditValue = Now
-                vbBdsf.Liste()
-                vbBdsf.ShowDialog()
+                KasaDefteri.txtTarih.EditValue = Now
+                KasaDefteri.Liste()
+                KasaDefteri.ShowDialog()
             End If
         Catch ex As Exception
             Msg.Hata(ex)
@@ -287,11 +286,11 @@ Partial Public Class FrmKasaFis
         Try
             If Yetki.Kasa(Kasa.KasaDefteri, True) = False Then Exit Sub
             If txtKasFisKarKod.Text <> "" Then
-                Dim vbBdsf As New FrmKasaDefteri(txtKasFisKarKod.Text)
-                vbBdsf.KasaGetir(txtKasFisKarKod.Text)
-                vbBdsf.txtTarih.EditValue = Now
-                vbBdsf.Liste()
-                vbBdsf.ShowDialog()
+                Dim KasaDefteri As New FrmKasaDefteri(txtKasFisKarKod.Text)
+                KasaDefteri.KasaGetir(txtKasFisKarKod.Text)
+                KasaDefteri.txtTarih.EditValue = Now
+                KasaDefteri.Liste()
+                KasaDefteri.ShowDialog()
             End If
         Catch ex As Exception
             Msg.Hata(ex)
