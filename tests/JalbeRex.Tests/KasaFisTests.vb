@@ -623,7 +623,7 @@ Public Class KasaFisTests
     End Sub
 
     ''' <summary>
-    ''' Kaydet's refusals: nothing is written and the reason is shown. Mended (FrmKasaFis.3.vb): the counter
+    ''' Kaydet's refusals: nothing is written and the reason is shown. Mended (FrmKasaFis.Kaydet.vb): the counter
     ''' box's date-window check showed its refusal but the save went on.
     ''' </summary>
     <Fact>

@@ -40,7 +40,7 @@ Public Class KasaListeTests
                                  .KASHARDOVTUTAR = DovTutar, .KASHARDOVKOD = If(DovTutar = 0, "", "USD"), .KASHARMUHKOD = "600 LS", .KASHARACIKLAMA = "Satır " & Tutar}
     End Function
 
-    ''' <summary>Saves one voucher through ManageKasa.InsertKasaFis in a transaction, as FrmKasaFis.3.vb does.</summary>
+    ''' <summary>Saves one voucher through ManageKasa.InsertKasaFis in a transaction, as FrmKasaFis.Kaydet.vb does.</summary>
     Private Function Kaydet(KasKod As String, Tarih As Date, ParamArray Satirlar() As KASAHAR) As ManageKasa.IResult
         For Each s In Satirlar
             s.KASHARTAR = Tarih
