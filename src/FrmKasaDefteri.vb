@@ -49,7 +49,7 @@ Public Class FrmKasaDefteri
             ' Fills the movement-type lookup. The stored value is KASFTNO and the shown text is
             ' "number-code". Only rows with KASFTONAY=1 are listed.
             Cmd.CommandText = "select KASFTKOD,CAST(KASFTNO AS varchar) + '-'+ KASFTKOD AS KASFTKOD2,KASFTNO from KASFISTIP 
-                                WHERE 1=1 AND KASFTMODUL='" & 38 & "' AND KASFTONAY=1 ORDER BY KASFTNO ASC"
+                                WHERE 1=1 AND KASFTMODUL='" & ObredexCommon.Obredex.Enums.Moduller.KasaFis & "' AND KASFTONAY=1 ORDER BY KASFTNO ASC"
             Dim dt As New System.Data.DataTable
             da.Fill(dt)
             Me.secFisTipi.DataSource = dt
@@ -122,7 +122,7 @@ ORDER BY ID,KASHARKASKOD,KASHARTAR,KASHARKAYONC,KASHARREFNO"
             ' 0. Example: opening 500 debit, 200 credit gives 300. A 100 debit then gives 400, and
             ' a 50 credit gives 350.
             For i As Integer = 0 To DT.Rows.Count - 1
-                Dim kartar As String = DT(i).Item("KASHARTAR".Trim)
+                Dim kartar As String = DT(i).Item("KASHARTAR")
                 Dim borc As Decimal = DT(i).Item("BORC")
                 Dim alacak As Decimal = DT(i).Item("ALACAK")
                 Dim dovBorc As Decimal = DT(i).Item("DOVBORC")
@@ -135,10 +135,10 @@ ORDER BY ID,KASHARKASKOD,KASHARTAR,KASHARKAYONC,KASHARREFNO"
                     DT(i).Item("BAKIYE") = borc - alacak
                     DT(i).Item("DOVBAKIYE") = dovBorc - dovalacak
                 Else
-                    Dim enkbakiye As Decimal = DT(i - 1).Item("BAKIYE")
-                    Dim enkdovbakiye As Decimal = DT(i - 1).Item("DOVBAKIYE")
-                    DT(i).Item("BAKIYE") = (borc - alacak) + enkbakiye
-                    DT(i).Item("DOVBAKIYE") = (dovBorc - dovalacak) + enkdovbakiye
+                    Dim oncekiBakiye As Decimal = DT(i - 1).Item("BAKIYE")
+                    Dim oncekiDovBakiye As Decimal = DT(i - 1).Item("DOVBAKIYE")
+                    DT(i).Item("BAKIYE") = (borc - alacak) + oncekiBakiye
+                    DT(i).Item("DOVBAKIYE") = (dovBorc - dovalacak) + oncekiDovBakiye
                 End If
 
             Next

@@ -113,7 +113,7 @@ Partial Public Class FrmKasaKarti
                     ' The command object is reused, so the old parameter is removed before @KASKOD
                     ' is added again. The balance query below relies on this same parameter.
                     komut.Parameters.Clear()
-                    komut.Parameters.AddWithValue("@KASKOD", txtkaskod.Text.ToString.Trim)
+                    komut.Parameters.AddWithValue("@KASKOD", txtkaskod.Text.Trim)
 
                     Dim Da As New SqlClient.SqlDataAdapter(komut)
                     Dim Dt As New DataTable
@@ -133,7 +133,6 @@ Partial Public Class FrmKasaKarti
                                                 DOVIZTURU=CASE WHEN KASDOVKOD='TL' OR KASDOVKOD='' THEN 'TL' ELSE KASDOVKOD END
                                             FROM KASMIZDEGER  WHERE KASKOD=@KASKOD GROUP BY  KASDOVKOD
                                         ) AS T1 GROUP BY T1.DOVIZTURU ORDER BY T1.DOVIZTURU DESC"
-                    Dim Da1 As New SqlClient.SqlDataAdapter(komut)
                     Dim Dt1 As New DataTable
                     Da.Fill(Dt1)
                     GridControl1.DataSource = Dt1
@@ -372,7 +371,7 @@ Partial Public Class FrmKasaKarti
                                     LEFT JOIN KASAFIS T2 WITH(NOLOCK) ON (KASAHAR.KASHARREFNO=T2.KASFISREFNO)
                                     LEFT JOIN KASFISTIP T3 WITH (NOLOCK) On (T2.KASFISTIPI=T3.KASFTNO)
                                     WHERE  KASHARKASKOD=@KASKOD"
-                komut.Parameters.AddWithValue("@KASKOD", txtkaskod.Text.ToString.Trim)
+                komut.Parameters.AddWithValue("@KASKOD", txtkaskod.Text.Trim)
 
                 Dim DA As New SqlClient.SqlDataAdapter(komut)
                 Dim DT As New DataTable
@@ -421,7 +420,7 @@ Partial Public Class FrmKasaKarti
 #End Region
 
 
-#Region "bellboy"
+#Region "KartGezinti"
     ''' <summary>
     ''' Browsing works only on a loaded card. Order follows the string sort of KASKOD. Next and
     ''' previous are relative to the trimmed current code, while first and last ignore it.
@@ -448,11 +447,11 @@ Partial Public Class FrmKasaKarti
 
                 If e.Item.Name = btnSonraki.Name Then
                     komut.CommandText = "select TOP 1 KASKOD from KASAKART WITH(NOLOCK) WHERE KASKOD>@KASKOD ORDER BY KASKOD ASC"
-                    komut.Parameters.AddWithValue("@KASKOD", txtkaskod.Text.ToString.Trim)
+                    komut.Parameters.AddWithValue("@KASKOD", txtkaskod.Text.Trim)
 
                 ElseIf e.Item.Name = btnOnceki.Name Then
                     komut.CommandText = "select TOP 1 KASKOD from KASAKART WITH(NOLOCK) WHERE KASKOD<@KASKOD ORDER BY KASKOD DESC"
-                    komut.Parameters.AddWithValue("@KASKOD", txtkaskod.Text.ToString.Trim)
+                    komut.Parameters.AddWithValue("@KASKOD", txtkaskod.Text.Trim)
 
                 ElseIf e.Item.Name = btnIlk.Name Then
                     komut.CommandText = "select TOP 1 KASKOD from KASAKART WITH(NOLOCK) ORDER BY KASKOD ASC"

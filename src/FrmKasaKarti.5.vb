@@ -38,7 +38,7 @@ Partial Public Class FrmKasaKarti
                 If CDbl(txtkassevno.Text.Trim) < KulSevNo Then Msg.Mesaj("Kullanıcı Yetki Hatası ...", True) : Exit Sub
             End If
 
-            If txtkaskod.Text.ToString.Trim = "" Then
+            If txtkaskod.Text.Trim = "" Then
                 Msg.Mesaj("Lütfen Kasa Kodu Giriniz..", True) : Exit Sub
             End If
 
@@ -50,7 +50,7 @@ Partial Public Class FrmKasaKarti
             Dim Komut As New SqlClient.SqlCommand
             Komut.Connection = Baglan
             Komut.CommandText = "select KASKOD from KASAKART WITH(NOLOCK) WHERE KASKOD=@KASKOD"
-            Komut.Parameters.AddWithValue("@KASKOD", txtkaskod.Text.ToString.Trim)
+            Komut.Parameters.AddWithValue("@KASKOD", txtkaskod.Text.Trim)
             Dim Dr As SqlClient.SqlDataReader = Komut.ExecuteReader
             ' On an existing card the row is expected to be there and is replaced further down.
             ' Only a new card with a code that is already taken is rejected.
@@ -100,7 +100,7 @@ Partial Public Class FrmKasaKarti
                 ' in this transaction, so every column is rewritten from the screen.
                 Komut.CommandText = "DELETE FROM KASAKART WHERE KASKOD=@KASKOD"
                 Komut.Parameters.Clear()
-                Komut.Parameters.AddWithValue("@KASKOD", txtkaskod.Text.ToString.Trim)
+                Komut.Parameters.AddWithValue("@KASKOD", txtkaskod.Text.Trim)
                 Komut.ExecuteNonQuery()
 
                 Komut.CommandText = "INSERT KASAKART 
@@ -118,27 +118,27 @@ Partial Public Class FrmKasaKarti
                         @KASENAZTUT,
                         @KASENFAZLATUT,@KASSONTAHTAR,@KASSONTEDTAR,@KASONAYTAR )"
                 Komut.Parameters.Clear()
-                Komut.Parameters.AddWithValue("@KASKOD", txtkaskod.Text.ToString.Trim)
-                Komut.Parameters.AddWithValue("@KASADI", txtkasadi.Text.ToString.Trim)
-                Komut.Parameters.AddWithValue("@KASADI2", txtkasadi2.Text.ToString.Trim)
-                Komut.Parameters.AddWithValue("@KASADI3", txtkasadi3.Text.ToString.Trim)
-                Komut.Parameters.AddWithValue("@KASYETKILI", txtkasyetkili.Text.ToString.Trim)
-                Komut.Parameters.AddWithValue("@KASYETKILI2", txtkasyetkili2.Text.ToString.Trim)
-                Komut.Parameters.AddWithValue("@KASYETKILI3", txtkasyetkili3.Text.ToString.Trim)
-                Komut.Parameters.AddWithValue("@KASACIK1", txtkasacik1.Text.ToString.Trim)
-                Komut.Parameters.AddWithValue("@KASACIK2", txtkasacik2.Text.ToString.Trim)
-                Komut.Parameters.AddWithValue("@KASACIK3", txtkasacik3.Text.ToString.Trim)
-                Komut.Parameters.AddWithValue("@KASACIK4", txtkasacik4.Text.ToString.Trim)
-                Komut.Parameters.AddWithValue("@KASACIK5", txtkasacik5.Text.ToString.Trim)
-                Komut.Parameters.AddWithValue("@KASOZKOD1", txtkasozkod1.Text.ToString.Trim)
-                Komut.Parameters.AddWithValue("@KASOZKOD2", txtkasozkod2.Text.ToString.Trim)
-                Komut.Parameters.AddWithValue("@KASOZKOD3", txtkasozkod3.Text.ToString.Trim)
-                Komut.Parameters.AddWithValue("@KASOZKOD4", txtkasozkod4.Text.ToString.Trim)
-                Komut.Parameters.AddWithValue("@KASOZKOD5", txtkasozkod5.Text.ToString.Trim)
-                Komut.Parameters.AddWithValue("@KASMUHKODU", txtkasmuhkodu.Text.ToString.Trim)
-                Komut.Parameters.AddWithValue("@KASSEVNO", If(txtdurum.Text.Trim = "Yeni Kart", KulSevNo.ToString, txtkassevno.Text.ToString.Trim))
-                Komut.Parameters.AddWithValue("@KASDOVKOD", txtkasdovkod.Text.ToString.Trim)
-                Komut.Parameters.AddWithValue("@KASDOVTUR", txtkasdovtur.Text.ToString.Trim)
+                Komut.Parameters.AddWithValue("@KASKOD", txtkaskod.Text.Trim)
+                Komut.Parameters.AddWithValue("@KASADI", txtkasadi.Text.Trim)
+                Komut.Parameters.AddWithValue("@KASADI2", txtkasadi2.Text.Trim)
+                Komut.Parameters.AddWithValue("@KASADI3", txtkasadi3.Text.Trim)
+                Komut.Parameters.AddWithValue("@KASYETKILI", txtkasyetkili.Text.Trim)
+                Komut.Parameters.AddWithValue("@KASYETKILI2", txtkasyetkili2.Text.Trim)
+                Komut.Parameters.AddWithValue("@KASYETKILI3", txtkasyetkili3.Text.Trim)
+                Komut.Parameters.AddWithValue("@KASACIK1", txtkasacik1.Text.Trim)
+                Komut.Parameters.AddWithValue("@KASACIK2", txtkasacik2.Text.Trim)
+                Komut.Parameters.AddWithValue("@KASACIK3", txtkasacik3.Text.Trim)
+                Komut.Parameters.AddWithValue("@KASACIK4", txtkasacik4.Text.Trim)
+                Komut.Parameters.AddWithValue("@KASACIK5", txtkasacik5.Text.Trim)
+                Komut.Parameters.AddWithValue("@KASOZKOD1", txtkasozkod1.Text.Trim)
+                Komut.Parameters.AddWithValue("@KASOZKOD2", txtkasozkod2.Text.Trim)
+                Komut.Parameters.AddWithValue("@KASOZKOD3", txtkasozkod3.Text.Trim)
+                Komut.Parameters.AddWithValue("@KASOZKOD4", txtkasozkod4.Text.Trim)
+                Komut.Parameters.AddWithValue("@KASOZKOD5", txtkasozkod5.Text.Trim)
+                Komut.Parameters.AddWithValue("@KASMUHKODU", txtkasmuhkodu.Text.Trim)
+                Komut.Parameters.AddWithValue("@KASSEVNO", If(txtdurum.Text.Trim = "Yeni Kart", KulSevNo.ToString, txtkassevno.Text.Trim))
+                Komut.Parameters.AddWithValue("@KASDOVKOD", txtkasdovkod.Text.Trim)
+                Komut.Parameters.AddWithValue("@KASDOVTUR", txtkasdovtur.Text.Trim)
                 ' EditValue has to be set on these lookups. A null value throws here, and the
                 ' Catch below rolls the transaction back.
                 Komut.Parameters.AddWithValue("@KASCALFLAG", txtkascalflag.EditValue.ToString.Trim)
@@ -146,8 +146,8 @@ Partial Public Class FrmKasaKarti
                 Komut.Parameters.AddWithValue("@KASTARKONT", txtkastarkontrol.EditValue.ToString.Trim)
                 ' Empty means 0. Otherwise the text is parsed as a decimal with the current culture
                 ' and given a dot as the decimal separator, so 1234,50 is sent as "1234.50".
-                Komut.Parameters.AddWithValue("@KASENAZTUT", If(txtkasenaz.Text.ToString.Trim = "", "0", Replace(CDec(txtkasenaz.Text).ToString.Trim, ",", ".")))
-                Komut.Parameters.AddWithValue("@KASENFAZLATUT", If(txtkasencok.Text.ToString.Trim = "", "0", Replace(CDec(txtkasencok.Text).ToString.Trim, ",", ".")))
+                Komut.Parameters.AddWithValue("@KASENAZTUT", If(txtkasenaz.Text.Trim = "", "0", Replace(CDec(txtkasenaz.Text).ToString.Trim, ",", ".")))
+                Komut.Parameters.AddWithValue("@KASENFAZLATUT", If(txtkasencok.Text.Trim = "", "0", Replace(CDec(txtkasencok.Text).ToString.Trim, ",", ".")))
                 Komut.Parameters.AddWithValue("@KASSONTAHTAR", If(txtkassontahsiltar.Text.Trim = "", #1/1/1900#, CDate(txtkassontahsiltar.Text)))
                 Komut.Parameters.AddWithValue("@KASSONTEDTAR", If(txtkassontediyetar.Text.Trim = "", #1/1/1900#, CDate(txtkassontediyetar.Text)))
                 Komut.Parameters.AddWithValue("@KASONAYTAR", If(txtkassononaytar.Text.Trim = "", #1/1/1900#, CDate(txtkassononaytar.Text)))
@@ -168,14 +168,14 @@ Partial Public Class FrmKasaKarti
                     ' A null value would leave the parameter unset and SQL Server would reject the
                     ' command, so an empty user code is sent instead.
                     Komut.Parameters.AddWithValue("@KULKOD", If(KulKod, ""))
-                    Komut.Parameters.AddWithValue("@KASKOD", txtkaskod.Text.ToString.Trim)
+                    Komut.Parameters.AddWithValue("@KASKOD", txtkaskod.Text.Trim)
                     Komut.ExecuteNonQuery()
                 Else
                     Komut.CommandText = "INSERT INTO SIRKETLOG 
 (SIRLOGMODUL,SIRLOGKONU,SIRLOGKYTTIPI,SIRLOGKYTKODU,SIRLOGILKKULKOD,SIRLOGILKTAR,SIRLOGSONKULKOD,SIRLOGSONTAR) 
 VALUES('" & Moduller.Kasa & "',1,1,@KASKOD,@KULKOD,'" & Now.ToString("yyyyMMdd HH:mm:ss") & "',@KULKOD,'" & Now.ToString("yyyyMMdd HH:mm:ss") & "' ) "
                     Komut.Parameters.Clear()
-                    Komut.Parameters.AddWithValue("@KASKOD", txtkaskod.Text.ToString.Trim)
+                    Komut.Parameters.AddWithValue("@KASKOD", txtkaskod.Text.Trim)
                     Komut.Parameters.AddWithValue("@KULKOD", If(KulKod, ""))
                     Komut.ExecuteNonQuery()
 
@@ -193,7 +193,7 @@ VALUES('" & Moduller.Kasa & "',1,1,@KASKOD,@KULKOD,'" & Now.ToString("yyyyMMdd H
                 If txtdurum.Text.Trim = "Yeni Kart" Then
                     ' A new card takes the saving user's level number, so the level check above
                     ' applies from the next save on.
-                    txtkassevno.Text = KulSevNo.ToString.Trim
+                    txtkassevno.Text = KulSevNo.ToString
                 End If
 
                 txtdurum.Text = "Eski Kart"
@@ -261,7 +261,7 @@ VALUES('" & Moduller.Kasa & "',1,1,@KASKOD,@KULKOD,'" & Now.ToString("yyyyMMdd H
                 ' A card that appears on any cash movement, as the cash box itself or as the
                 ' counter cash box, cannot be deleted.
                 Komut.CommandText = "select KASHARKASKOD from KASAHAR WITH(NOLOCK) WHERE KASHARKASKOD=@KASKOD or KASHARKASKARSIKOD=@KASKOD"
-                Komut.Parameters.AddWithValue("@KASKOD", txtkaskod.Text.ToString.Trim)
+                Komut.Parameters.AddWithValue("@KASKOD", txtkaskod.Text.Trim)
                 Dim Dr As SqlClient.SqlDataReader = Komut.ExecuteReader
                 If Dr.Read = True Then
                     Dr.Close()
@@ -339,7 +339,7 @@ VALUES('" & Moduller.Kasa & "',1,1,@KASKOD,@KULKOD,'" & Now.ToString("yyyyMMdd H
                     End If
                 End If
                 ' Only the first selected row of the list is opened.
-                eski_kasakart(List.Result(0).KasKod.ToString.Trim)
+                eski_kasakart(List.Result(0).KasKod.Trim)
             End If
         Catch ex As Exception
             Msg.Hata(ex)
@@ -470,9 +470,9 @@ VALUES('" & Moduller.Kasa & "',1,1,@KASKOD,@KULKOD,'" & Now.ToString("yyyyMMdd H
             Else
                 Exit Sub
             End If
-            Dim fiss As New JalbeRex.FrmKasaFisTipList
-            If fiss.ShowDialog() = Windows.Forms.DialogResult.OK Then
-                Dim fisTipno = fiss.Result(0).FisTipNo
+            Dim TipList As New JalbeRex.FrmKasaFisTipList
+            If TipList.ShowDialog() = Windows.Forms.DialogResult.OK Then
+                Dim fisTipno = TipList.Result(0).FisTipNo
                 Dim fis As New FrmKasaFis
                 fis.Yeni_kasa_fisi(fisTipno)
                 ' The new voucher opens without blocking this screen, with the current cash code
@@ -519,7 +519,7 @@ VALUES('" & Moduller.Kasa & "',1,1,@KASKOD,@KULKOD,'" & Now.ToString("yyyyMMdd H
             If txtdurum.Text.Trim = "Yeni Kart" Then Msg.Mesaj("Lütfen Ekrandaki Bilgiyi Kayıt Ediniz ...", True) : Exit Sub
 
             If txtdurum.Text.Trim = "Eski Kart" Then
-                Dim vlist As New FrmListDizaynTip(Design.Moduller.Kasa, CStr(txtkaskod.Text.Trim), "", "")
+                Dim vlist As New FrmListDizaynTip(Design.Moduller.Kasa, txtkaskod.Text.Trim, "", "")
                 vlist.ShowDialog()
             End If
         Catch ex As Exception
@@ -530,13 +530,13 @@ VALUES('" & Moduller.Kasa & "',1,1,@KASKOD,@KULKOD,'" & Now.ToString("yyyyMMdd H
     Private Sub btnKasaDefteri_ItemClick(sender As Object, e As DevExpress.XtraBars.ItemClickEventArgs) Handles btnKasaDefteri.ItemClick
         Try
             If txtkaskod.Text <> "" Then
-                Dim List As New FrmKasaDefteri(txtkaskod.Text)
-                List.KasaGetir(txtkaskod.Text)
+                Dim KasaDefteri As New FrmKasaDefteri(txtkaskod.Text)
+                KasaDefteri.KasaGetir(txtkaskod.Text)
                 ' The cash book opens for this cash box with today as its date and is listed
                 ' before it is shown.
-                List.txtTarih.EditValue = Now
-                List.Liste()
-                List.ShowDialog()
+                KasaDefteri.txtTarih.EditValue = Now
+                KasaDefteri.Liste()
+                KasaDefteri.ShowDialog()
             End If
         Catch ex As Exception
             Msg.Hata(ex)

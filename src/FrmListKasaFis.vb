@@ -157,7 +157,7 @@ Public Class FrmListKasaFis
 
         End Try
     End Sub
-    Private Sub GridView1_FocusedRowObjectChanged(ByVal sender As Object, ByVal e As FocusedRowObjectChangedEventArgs) Handles GridViewFisListesi.FocusedRowObjectChanged
+    Private Sub GridViewFisListesi_FocusedRowObjectChanged(ByVal sender As Object, ByVal e As FocusedRowObjectChangedEventArgs) Handles GridViewFisListesi.FocusedRowObjectChanged
 
         Try
             If GridViewFisListesi.FocusedRowHandle >= 0 Then
@@ -232,14 +232,14 @@ WHERE KASHARREFNO='" & GridViewFisListesi.GetFocusedRowCellValue("KASFISREFNO").
 
         End Try
     End Sub
-    Private Sub GridView1_ColumnPositionChanged(sender As Object, e As EventArgs) Handles GridViewKalemListesi.ColumnPositionChanged, GridViewFisListesi.ColumnPositionChanged
+    Private Sub GridViewKalemListesi_ColumnPositionChanged(sender As Object, e As EventArgs) Handles GridViewKalemListesi.ColumnPositionChanged, GridViewFisListesi.ColumnPositionChanged
         Try
 
         Catch ex As Exception
 
         End Try
     End Sub
-    Private Sub GridView1_ColumnWidthChanged(sender As Object, e As ColumnEventArgs) Handles GridViewKalemListesi.ColumnWidthChanged, GridViewFisListesi.ColumnWidthChanged
+    Private Sub GridViewKalemListesi_ColumnWidthChanged(sender As Object, e As ColumnEventArgs) Handles GridViewKalemListesi.ColumnWidthChanged, GridViewFisListesi.ColumnWidthChanged
         Try
         Catch ex As Exception
 

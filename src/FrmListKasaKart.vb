@@ -90,8 +90,6 @@ Public Class FrmListKasaKart
             txtarama.Properties.Buttons.Item(0).Kind = DevExpress.XtraEditors.Controls.ButtonPredefines.Redo
             liste()
 
-            Dim Layout As New SaveRestore(Islemler.LayoutPath, Islemler.KulKod)
-
             Dim Grid As New Obredex.Views.Grid(GridViewKasaKartListesi)
             Grid.ListeAyar(45, True)
 
@@ -128,15 +126,15 @@ Public Class FrmListKasaKart
 
                 Dim Yetkili = GridViewKasaKartListesi.GetFocusedRowCellValue("KASYETKILI").ToString.Trim
 
-                Dim OzkKod1 = GridViewKasaKartListesi.GetFocusedRowCellValue("KASOZKOD1").ToString.Trim
+                Dim OzKod1 = GridViewKasaKartListesi.GetFocusedRowCellValue("KASOZKOD1").ToString.Trim
 
-                Dim OzkKod2 = GridViewKasaKartListesi.GetFocusedRowCellValue("KASOZKOD2").ToString.Trim
+                Dim OzKod2 = GridViewKasaKartListesi.GetFocusedRowCellValue("KASOZKOD2").ToString.Trim
 
-                Dim OzkKod3 = GridViewKasaKartListesi.GetFocusedRowCellValue("KASOZKOD3").ToString.Trim
+                Dim OzKod3 = GridViewKasaKartListesi.GetFocusedRowCellValue("KASOZKOD3").ToString.Trim
 
-                Dim OzkKod4 = GridViewKasaKartListesi.GetFocusedRowCellValue("KASOZKOD4").ToString.Trim
+                Dim OzKod4 = GridViewKasaKartListesi.GetFocusedRowCellValue("KASOZKOD4").ToString.Trim
 
-                Dim OzkKod5 = GridViewKasaKartListesi.GetFocusedRowCellValue("KASOZKOD5").ToString.Trim
+                Dim OzKod5 = GridViewKasaKartListesi.GetFocusedRowCellValue("KASOZKOD5").ToString.Trim
 
                 Dim Bakiye As Decimal = CDec(GridViewKasaKartListesi.GetFocusedRowCellValue("KASBAKIYE").ToString.Trim)
 
@@ -149,11 +147,11 @@ Public Class FrmListKasaKart
                            .KasAdi = Adi,
                            .KasBakiye = Bakiye,
                            .KasDovKod = DovKod,
-                           .KasOzKod1 = OzkKod1,
-                           .KasOzKod2 = OzkKod2,
-                           .KasOzKod3 = OzkKod3,
-                           .KasOzKod4 = OzkKod4,
-                           .KasOzKod5 = OzkKod5,
+                           .KasOzKod1 = OzKod1,
+                           .KasOzKod2 = OzKod2,
+                           .KasOzKod3 = OzKod3,
+                           .KasOzKod4 = OzKod4,
+                           .KasOzKod5 = OzKod5,
                            .KasYetkili = Yetkili
                            })
                     DialogResult = DialogResult.OK
@@ -351,9 +349,8 @@ Public Class FrmListKasaKart
 
     Private Sub txtarama_KeyDown(sender As Object, e As KeyEventArgs) Handles txtarama.KeyDown
         Try
-            ' 34 and 40 are the Keys values for PageDown and Down, which move focus from the
-            ' search box into the grid.
-            If e.KeyCode = 34 Or e.KeyCode = 40 Then
+            ' PageDown and Down move focus from the search box into the grid.
+            If e.KeyCode = Keys.PageDown Or e.KeyCode = Keys.Down Then
                 GridViewKasaKartListesi.Focus()
             End If
 
@@ -362,7 +359,7 @@ Public Class FrmListKasaKart
         End Try
     End Sub
 
-    Private Sub GridView1_CustomColumnDisplayText(sender As Object, e As DevExpress.XtraGrid.Views.Base.CustomColumnDisplayTextEventArgs) Handles GridViewKasaKartListesi.CustomColumnDisplayText
+    Private Sub GridViewKasaKartListesi_CustomColumnDisplayText(sender As Object, e As DevExpress.XtraGrid.Views.Base.CustomColumnDisplayTextEventArgs) Handles GridViewKasaKartListesi.CustomColumnDisplayText
         Try
 
             If e.Column.FieldName = "EKLEMETARIHI" Then
