@@ -2,7 +2,7 @@ Imports System.Data.SqlClient
 Imports JalbeRex.rObredex.Data.Eta.Manage
 Imports ObredexCommon.Obredex.Data.Eta.Models.ModelKasaGrup
 
-''' <summary>ManageKasa through the SQL Server stand-in, called the way FrmKasaFis.Kaydet.vb and FrmKasaKarti.5.vb call it.</summary>
+''' <summary>ManageKasa through the SQL Server stand-in, called the way FrmKasaFis.Kaydet.vb and FrmKasaKarti.Dugmeler.vb call it.</summary>
 <Collection("Veritabani")>
 Public Class ManageKasaTests
 
