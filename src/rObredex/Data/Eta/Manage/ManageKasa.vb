@@ -80,10 +80,9 @@ Namespace rObredex.Data.Eta.Manage
             Dim Mzn = New Mizan(Command)
             Dim Dt_KasaHar As New DataTable()
             Dim da As New SqlDataAdapter
-            Dim Convert As New Obredex.Convert
             Dim Results As New List(Of IResult)
             Try
-                Genel.GetLockTable(38, Command)
+                Genel.GetLockTable(Moduller.KasaFis, Command)
 
                 Dim ModelFisTip_Muhasebe As MdlFisTip.Muhasebe
                 Dim ModelFisTip_MuhasebeGenel As MdlFisTip.MuhasebeGenel
@@ -91,21 +90,21 @@ Namespace rObredex.Data.Eta.Manage
                 Dim ModelFisTip_CariGenel As MdlFisTip.CariGenel
                 Dim Control As New Controls(Command)
                 For Each _KasFis In _KasaFis
-                    Dim KasnFisRefNo = _KasFis.KASFISREFNO
+                    Dim KasFisRefNo = _KasFis.KASFISREFNO
                     ' A missing counter reference is treated as 0.
                     Dim KasKarRefNo = If(IsNothing(_KasFis.KASFISKARREFNO), 0, _KasFis.KASFISKARREFNO)
                     Dim Kontrol As Boolean = False
-                    ManageFisTip = New ManageFisTip(Command, _KasFis.KASFISTIPI, 38, MasterName)
+                    ManageFisTip = New ManageFisTip(Command, _KasFis.KASFISTIPI, Moduller.KasaFis, MasterName)
                     ModelFisTip_Kasa = ManageFisTip.ParamFisTip.Kasa
                     ModelFisTip_KasaGenel = ManageFisTip.ParamFisTip.KasaGenel
 
                     ' The ledger and customer type numbers come from the cash type loaded just
                     ' above, so these lookups must follow it.
-                    ManageFisTip = New ManageFisTip(Command, ModelFisTip_Kasa.KASFTMUHFTNO, 4, MasterName)
+                    ManageFisTip = New ManageFisTip(Command, ModelFisTip_Kasa.KASFTMUHFTNO, Moduller.MUHASEBE, MasterName)
                     ModelFisTip_Muhasebe = ManageFisTip.ParamFisTip.Muhasebe
                     ModelFisTip_MuhasebeGenel = ManageFisTip.ParamFisTip.MuhasebeGenel
 
-                    ManageFisTip = New ManageFisTip(Command, ModelFisTip_Kasa.KASFTCARFTNO, 2, MasterName)
+                    ManageFisTip = New ManageFisTip(Command, ModelFisTip_Kasa.KASFTCARFTNO, Moduller.CARI, MasterName)
                     ModelFisTip_Cari = ManageFisTip.ParamFisTip.Cari
                     ModelFisTip_CariGenel = ManageFisTip.ParamFisTip.CariGenel
 
@@ -113,7 +112,7 @@ Namespace rObredex.Data.Eta.Manage
                     Dim VarsayılanKarsıDevir As Integer = ModelFisTip_KasaGenel.KASGENFTKARSI
                     Dim VarsayılanFisOzelFlag As Integer = ModelFisTip_KasaGenel.KASGENFTOZELFIS
                     Dim VarsayılanEtaEvrNo As String = _KasFis.KASFISEVRAKNO1.Trim
-                    Dim VarsayılanEvrTarih As String = Convert.DateToSting(_KasFis.KASFISTAR)
+                    Dim VarsayılanEvrTarih As String = Con.DateToSting(_KasFis.KASFISTAR)
                     Dim VarsCariCommit As Integer = ModelFisTip_KasaGenel.KASGENFTCAR
                     Dim VarsMuhCommit As Integer = ModelFisTip_KasaGenel.KASGENFTMUH
                     Dim VarsCariFisTip As Integer = ModelFisTip_Kasa.KASFTCARFTNO
@@ -127,16 +126,16 @@ Namespace rObredex.Data.Eta.Manage
 
                     ' Source and salesperson are normalised to integers. A 0 falls back to 38 and
                     ' to KulSevNo respectively.
-                    _KasFis.KASFISKAYNAK = Convert.StringToInteger(_KasFis.KASFISKAYNAK)
-                    _KasFis.KASFISSEVNO = Convert.StringToInteger(_KasFis.KASFISSEVNO)
+                    _KasFis.KASFISKAYNAK = Con.StringToInteger(_KasFis.KASFISKAYNAK)
+                    _KasFis.KASFISSEVNO = Con.StringToInteger(_KasFis.KASFISSEVNO)
 
-                    If _KasFis.KASFISKAYNAK = 0 Then _KasFis.KASFISKAYNAK = 38
+                    If _KasFis.KASFISKAYNAK = 0 Then _KasFis.KASFISKAYNAK = Moduller.KasaFis
                     If _KasFis.KASFISSEVNO = 0 Then _KasFis.KASFISSEVNO = KulSevNo
 
                     ' An empty document number draws the next number for the type; the local copy
                     ' is refreshed to match.
                     If _KasFis.KASFISEVRAKNO1 = "" Then
-                        _KasFis.KASFISEVRAKNO1 = Genel.GetEtaEvrakNo(38, ModelFisTip_Kasa.KASFTEVRAKNO)
+                        _KasFis.KASFISEVRAKNO1 = Genel.GetEtaEvrakNo(Moduller.KasaFis, ModelFisTip_Kasa.KASFTEVRAKNO)
                         VarsayılanEtaEvrNo = _KasFis.KASFISEVRAKNO1
                     End If
 
@@ -148,17 +147,17 @@ Namespace rObredex.Data.Eta.Manage
                     ' A reference of 0 marks a new voucher. With the counter setting at 1, the
                     ' counter voucher takes the next number; for example, ref 500 gives counter
                     ' ref 501.
-                    If KasnFisRefNo = 0 Then
-                        KasnFisRefNo = Genel.GetEtaRefNo(38, Command)
-                        _KasFis.KASFISREFNO = KasnFisRefNo
+                    If KasFisRefNo = 0 Then
+                        KasFisRefNo = Genel.GetEtaRefNo(Moduller.KasaFis, Command)
+                        _KasFis.KASFISREFNO = KasFisRefNo
                         If VarsayılanKarsıDevir = 1 Then
-                            KasKarRefNo = KasnFisRefNo + 1
+                            KasKarRefNo = KasFisRefNo + 1
                             _KasFis.KASFISKARREFNO = KasKarRefNo
                         End If
                         Kontrol = False
                     Else
                         Kontrol = True
-                        Command.CommandText = "select top 1 * from KASAFIS WITH(NOLOCK) WHERE KASFISREFNO='" & KasnFisRefNo & "'"
+                        Command.CommandText = "select top 1 * from KASAFIS WITH(NOLOCK) WHERE KASFISREFNO='" & KasFisRefNo & "'"
                         Dim sr As SqlDataReader = Command.ExecuteReader
                         If sr.Read = True Then
                             VarsMuhRefNo = sr("KASFISMUHREFNO").ToString.Trim 'Muhasebe Ref
@@ -174,12 +173,12 @@ Namespace rObredex.Data.Eta.Manage
                         ' Cash codes of the old lines are collected before the lines are deleted,
                         ' so those balances are recomputed at the end even if the new lines no
                         ' longer use those codes.
-                        Command.CommandText = "select KASHARKASKOD from KASAHAR WHERE KASHARREFNO IN ('" & KasnFisRefNo & "','" & KasKarRefNo & "') group by KASHARKASKOD"
+                        Command.CommandText = "select KASHARKASKOD from KASAHAR WHERE KASHARREFNO IN ('" & KasFisRefNo & "','" & KasKarRefNo & "') group by KASHARKASKOD"
                         da.SelectCommand = Command
                         da.Fill(Dt_KasaHar)
                         ' False skips the per-card recompute here, because all collected codes are
                         ' recomputed once after the loop.
-                        DeleteKasaFis(KasnFisRefNo, False)
+                        DeleteKasaFis(KasFisRefNo, False)
                         If VarsayılanKarsıDevir = 1 Then DeleteKasaFis(KasKarRefNo, False)
                     End If
                     ' Line order numbers start at 1 for every voucher.
@@ -215,11 +214,11 @@ Namespace rObredex.Data.Eta.Manage
                             ' Ledger posting and the customer-line count happen only when the
                             ' source is 38, after the zero default above. Vouchers from another
                             ' source get neither.
-                            If _KasFis.KASFISKAYNAK = 38 Then
+                            If _KasFis.KASFISKAYNAK = Moduller.KasaFis Then
                                 If VarsMuhCommit = 1 And VarsMuhFisTip <> 0 And Config(0).MdlMuhasebe Then
                                     ' One ledger reference is reserved per voucher, on the first
                                     ' line that reaches this point.
-                                    If VarsMuhRefNo = 0 Then VarsMuhRefNo = Genel.GetEtaRefNo(4, Command) : _KasFis.KASFISMUHREFNO = VarsMuhRefNo
+                                    If VarsMuhRefNo = 0 Then VarsMuhRefNo = Genel.GetEtaRefNo(Moduller.MUHASEBE, Command) : _KasFis.KASFISMUHREFNO = VarsMuhRefNo
                                     ' The KASAKART lookup runs only when this line's cash code
                                     ' differs from the last code looked up and the line carries no
                                     ' ledger code of its own; following lines of that box take the
@@ -246,7 +245,7 @@ Namespace rObredex.Data.Eta.Manage
                                     ElseIf KasaHar.KASHARKASMUHKOD = "" Then
                                         KasaHar.KASHARKASMUHKOD = g_ActiveKasaMuhKod
                                     End If
-                                    Dim BelgeTurNo = ManageMuhasebe.BelgeTur(KasaHar.KASHARISTIPNO, ModelFisTip_KasaGenel.KASGENFTNO, 38)
+                                    Dim BelgeTurNo = ManageMuhasebe.BelgeTur(KasaHar.KASHARISTIPNO, ModelFisTip_KasaGenel.KASGENFTNO, Moduller.KasaFis)
                                     'Muhasebe Kasa İşlemi
                                     If KasaHar.KASHARMUHKOD <> "" Then
                                         Dim DogruSatır As ModelMuhasebeGrup.MUHHAR = New ModelMuhasebeGrup.MUHHAR
@@ -275,7 +274,7 @@ Namespace rObredex.Data.Eta.Manage
                         Dim g_MuhRef As New ModelMuhasebeGrup.MUHFIS
                         If A_MuhHar.Count <> 0 Then
                             ' The header's document type is resolved with transaction type 0.
-                            g_MuhRef.MUHFISBELTUR = ManageMuhasebe.BelgeTur(0, ModelFisTip_KasaGenel.KASGENFTNO, 38)
+                            g_MuhRef.MUHFISBELTUR = ManageMuhasebe.BelgeTur(0, ModelFisTip_KasaGenel.KASGENFTNO, Moduller.KasaFis)
                             g_MuhRef.MUHFISCINSI = VarsMuhFisTip : g_MuhRef.MUHFISHAZKOD = _KasFis.KASFISHAZKOD : g_MuhRef.MUHFISKONTKOD = _KasFis.KASFISKONTKOD : g_MuhRef.MUHFISHAZNOT = _KasFis.KASFISHAZNOT : g_MuhRef.MUHFISHAZTAR = _KasFis.KASFISHAZTAR : g_MuhRef.MUHFISKONTTAR = _KasFis.KASFISKONTTAR : g_MuhRef.MUHFISONAYNOT = _KasFis.KASFISONAYNOT
                             g_MuhRef.MUHFISISYKOD = _KasFis.KASFISISYKOD : g_MuhRef.MUHFISKAYNAK = _KasFis.KASFISKAYNAK : g_MuhRef.MUHFISOZELKOD1 = _KasFis.KASFISOZKOD1 : g_MuhRef.MUHFISOZELKOD2 = _KasFis.KASFISOZKOD2 : g_MuhRef.MUHFISOZELKOD3 = _KasFis.KASFISOZKOD3
                             g_MuhRef.MUHFISBASFLAG = 0 : g_MuhRef.MUHFISREFNO = VarsMuhRefNo : g_MuhRef.MUHFISKAYITONC = ModelFisTip_MuhasebeGenel.MUHGENFTKAYONC : g_MuhRef.MUHFISMASMER = _KasFis.KASFISMASMER : g_MuhRef.MUHFISSEVNO = _KasFis.KASFISSEVNO
@@ -319,23 +318,23 @@ Namespace rObredex.Data.Eta.Manage
                                         "@P38,@P39,@P40,@P41,@P42," & vbCrLf &
                                         "@P43,@P44,@P45," & vbCrLf &
                                         "@P46,@P47)",
-                                        Convert.DateToSting(_KasFis.KASFISTAR), KasnFisRefNo, ModelFisTip_Kasa.KASFTNO, ModelFisTip_KasaGenel.KASGENFTKAYONC,
+                                        Con.DateToSting(_KasFis.KASFISTAR), KasFisRefNo, ModelFisTip_Kasa.KASFTNO, ModelFisTip_KasaGenel.KASGENFTKAYONC,
                                         ModelFisTip_KasaGenel.KASGENFTOZELFIS, _KasFis.KASFISKAYNAK, ModelFisTip_KasaGenel.KASGENFTTIP, KasKarRefNo, VarsMuhRefNo,
                                         _KasFis.KASFISKASKOD, _KasFis.KASFISKASADI, _KasFis.KASFISKASKARSIKOD, _KasFis.KASFISKASKARSIADI, _KasFis.KASFISOZKOD1,
                                         _KasFis.KASFISOZKOD2, _KasFis.KASFISOZKOD3, _KasFis.KASFISACIKLAMA1, _KasFis.KASFISACIKLAMA2, _KasFis.KASFISACIKLAMA3,
-                                        _KasFis.KASFISEVRAKNO1, _KasFis.KASFISEVRAKNO2, _KasFis.KASFISEVRAKNO3, Convert.DateToSting(_KasFis.KASFISDOVTAR),
-                                        Convert.DecimalToSting(_KasFis.KASFISBORCTOP), Convert.DecimalToSting(_KasFis.KASFISALACAKTOP), Convert.DecimalToSting(_KasFis.KASFISDOVBORCTOP),
-                                        Convert.DecimalToSting(_KasFis.KASFISDOVALACAKTOP), _KasFis.KASFISHAZKOD, Convert.DateToSting(_KasFis.KASFISHAZTAR), _KasFis.KASFISHAZNOT,
-                                        _KasFis.KASFISKONTKOD, Convert.DateToSting(_KasFis.KASFISKONTTAR), _KasFis.KASFISKONTNOT, _KasFis.KASFISONAYKOD,
-                                        Convert.DateToSting(_KasFis.KASFISONAYTAR), _KasFis.KASFISONAYNOT, _KasFis.KASFISMASMER, _KasFis.KASFISTOPCARREFNO,
+                                        _KasFis.KASFISEVRAKNO1, _KasFis.KASFISEVRAKNO2, _KasFis.KASFISEVRAKNO3, Con.DateToSting(_KasFis.KASFISDOVTAR),
+                                        Con.DecimalToSting(_KasFis.KASFISBORCTOP), Con.DecimalToSting(_KasFis.KASFISALACAKTOP), Con.DecimalToSting(_KasFis.KASFISDOVBORCTOP),
+                                        Con.DecimalToSting(_KasFis.KASFISDOVALACAKTOP), _KasFis.KASFISHAZKOD, Con.DateToSting(_KasFis.KASFISHAZTAR), _KasFis.KASFISHAZNOT,
+                                        _KasFis.KASFISKONTKOD, Con.DateToSting(_KasFis.KASFISKONTTAR), _KasFis.KASFISKONTNOT, _KasFis.KASFISONAYKOD,
+                                        Con.DateToSting(_KasFis.KASFISONAYTAR), _KasFis.KASFISONAYNOT, _KasFis.KASFISMASMER, _KasFis.KASFISTOPCARREFNO,
                                         _KasFis.KASFISTOPREFNO, _KasFis.KASFISSEVNO, _KasFis.KASFISISYKOD, _KasFis.KASFISDOVKOD, _KasFis.KASFISDOVTUR,
-                                        Convert.DecimalToSting(_KasFis.KASFISDOVKUR), Convert.DecimalToSting(_KasFis.KASFISKARTDOVTOP), Convert.DateToSting(_KasFis.KASFISTRNTAR),
+                                        Con.DecimalToSting(_KasFis.KASFISDOVKUR), Con.DecimalToSting(_KasFis.KASFISKARTDOVTOP), Con.DateToSting(_KasFis.KASFISTRNTAR),
                                         _KasFis.KASFISTRNREFNO, _KasFis.KASFISTRNTIPI) 'KASA Fisleri
                     ' The lines go in after the header and take the ledger reference already set
                     ' on the voucher object.
                     InsertKasaHareket(_KasFis)
                     ' A transfer also writes its counter voucher under the reserved counter ref.
-                    If VarsayılanKarsıDevir = 1 Then KarsiFisYaz(KasnFisRefNo, KasKarRefNo)
+                    If VarsayılanKarsıDevir = 1 Then KarsiFisYaz(KasFisRefNo, KasKarRefNo)
                     ' Customer vouchers are generated only when no counter voucher is used and at
                     ' least one line counted a customer code.
                     If VarsCariCommit = 1 And VarsCariFisTip <> 0 And g_CariHarCount > 0 And VarsayılanKarsıDevir <> 1 Then
@@ -349,29 +348,29 @@ Namespace rObredex.Data.Eta.Manage
                         End If
                         ' KasaToCari numbers the customer vouchers consecutively from this value.
                         ' For example, 900 with three customers gives 900, 901 and 902.
-                        VarsTopCarRef = Genel.GetEtaRefNo(2, Command)
-                        KasaToCari(KasnFisRefNo, VarsTopCarRef, ModelFisTip_Cari.CARFTNO, ModelFisTip_Cari.CARFTEVRAKNO)
+                        VarsTopCarRef = Genel.GetEtaRefNo(Moduller.CARI, Command)
+                        KasaToCari(KasFisRefNo, VarsTopCarRef, ModelFisTip_Cari.CARFTNO, ModelFisTip_Cari.CARFTEVRAKNO)
                         ' The customer counter records the highest reference just written, one below the next free one.
-                        Genel.SetEtaRefNo(2, Genel.GetEtaRefNo(2, Command) - 1)
+                        Genel.SetEtaRefNo(Moduller.CARI, Genel.GetEtaRefNo(Moduller.CARI, Command) - 1)
                         _KasFis.KASFISTOPCARREFNO = VarsTopCarRef
                     End If
 
                     ' These codes are appended to the ones collected before the delete, so a code
                     ' can appear twice and be recomputed twice.
-                    Command.CommandText = "select KASHARKASKOD from KASAHAR WHERE KASHARREFNO IN ('" & KasnFisRefNo & "','" & KasKarRefNo & "') GROUP BY KASHARKASKOD"
+                    Command.CommandText = "select KASHARKASKOD from KASAHAR WHERE KASHARREFNO IN ('" & KasFisRefNo & "','" & KasKarRefNo & "') GROUP BY KASHARKASKOD"
                     da.SelectCommand = Command
                     da.Fill(Dt_KasaHar)
 
                     ' The header row was inserted before the customer reference was known, so the
                     ' reference is written here.
-                    Command.CommandText = "UPDATE KASAFIS SET KASFISTOPCARREFNO='" & VarsTopCarRef & "' WHERE KASFISREFNO='" & KasnFisRefNo & "'"
+                    Command.CommandText = "UPDATE KASAFIS SET KASFISTOPCARREFNO='" & VarsTopCarRef & "' WHERE KASFISREFNO='" & KasFisRefNo & "'"
                     Command.ExecuteNonQuery()
 
-                    Results.Add(New IResult With {.RefNo = KasnFisRefNo, .EvrakNo = _KasFis.KASFISEVRAKNO1, .KarRefNo = KasKarRefNo, .MuhRefNo = VarsMuhRefNo, .CarRefNo = VarsTopCarRef})
+                    Results.Add(New IResult With {.RefNo = KasFisRefNo, .EvrakNo = _KasFis.KASFISEVRAKNO1, .KarRefNo = KasKarRefNo, .MuhRefNo = VarsMuhRefNo, .CarRefNo = VarsTopCarRef})
                     ' Only new vouchers advance the counter. It receives the highest number this
                     ' voucher used: 501 when a counter voucher was reserved, otherwise 500.
-                    If Kontrol = False Then Genel.SetEtaRefNo(38, If(VarsayılanKarsıDevir = 1, KasKarRefNo, KasnFisRefNo))
-                    Genel.SetSirketLog(38, Islemler.KulKod, KasnFisRefNo, "", SirlogKytTipi.Kayıt, SirlogKonu.Ekleme)
+                    If Kontrol = False Then Genel.SetEtaRefNo(Moduller.KasaFis, If(VarsayılanKarsıDevir = 1, KasKarRefNo, KasFisRefNo))
+                    Genel.SetSirketLog(Moduller.KasaFis, Islemler.KulKod, KasFisRefNo, "", SirlogKytTipi.Kayıt, SirlogKonu.Ekleme)
                 Next
 
                 ' Balances are recomputed once per collected cash code, after every voucher in the
@@ -384,7 +383,7 @@ Namespace rObredex.Data.Eta.Manage
                 Throw ex
             Finally
                 ' The lock is released on every exit: success, a rejected ledger code or an error.
-                Genel.SetLockTable(38, Command)
+                Genel.SetLockTable(Moduller.KasaFis, Command)
             End Try
 
         End Function
@@ -395,10 +394,9 @@ Namespace rObredex.Data.Eta.Manage
         ''' </summary>
         Private Sub InsertKasaHareket(_KasaFis As KASAFIS)
             Try
-                Dim hareket = _KasaFis.KASAHARLIST
                 Dim i = 1
 
-                For Each _KasaHar In hareket
+                For Each _KasaHar In _KasaFis.KASAHARLIST
                     _KasaHar.KASHARSIRANO = i
                     ExecuteTextParams("INSERT INTO " & SirketName & "..KASAHAR(KASHARTAR,KASHARREFNO,KASHARTIPI,KASHARKAYONC," & vbCrLf &
                                     "KASHAROZELFIS,KASHARKAYNAK,KASHARGCFLAG,KASHARKARREFNO,KASHARMUHREFNO,KASHARKASKOD,KASHARKASADI,KASHARKASKARSIKOD," & vbCrLf &
@@ -591,9 +589,9 @@ Namespace rObredex.Data.Eta.Manage
                     Dim KasaRefNo As Integer = Fatura.FATFISKASREFNO
                     ' An invoice that already has a cash reference reuses it. Otherwise a new one
                     ' is taken and the counter is stored as that number plus 1.
-                    If KasaRefNo = 0 Then KasaRefNo = genel.GetEtaRefNo(38) : genel.SetEtaRefNo(38, KasaRefNo + 1)
-                    Dim KasaEvfNo = genel.GetEtaEvrakNo(38, 2)
-                    Dim ManageFisTip As New ManageFisTip(Command, Fatura.FATFISTIPI, 3, MasterName)
+                    If KasaRefNo = 0 Then KasaRefNo = genel.GetEtaRefNo(Moduller.KasaFis) : genel.SetEtaRefNo(Moduller.KasaFis, KasaRefNo + 1)
+                    Dim KasaEvrNo = genel.GetEtaEvrakNo(Moduller.KasaFis, 2)
+                    Dim ManageFisTip As New ManageFisTip(Command, Fatura.FATFISTIPI, Moduller.FATURA, MasterName)
                     Dim ModelFisTip_FaturaGenel = ManageFisTip.ParamFisTip.FaturaGenel
                     Dim ModelFisTip_Fatura = ManageFisTip.ParamFisTip.Fatura
 
@@ -632,7 +630,7 @@ Namespace rObredex.Data.Eta.Manage
                                               "@P31,@P32,@P33)",
                                               Con.DateToSting(Fatura.FATFISTAR), KasaRefNo, ModelFisTip_Fatura.FATFTKASFTNO, Fatura.FATFISKAYONC,
                                               Fatura.FATFISOZELFIS, If(Fatura.FATFISGCFLAG = 1, "2", "1"),
-                                              Fatura.FATFISMUHREFNO, KasaKodu, KasaUnvan, KasaEvfNo,
+                                              Fatura.FATFISMUHREFNO, KasaKodu, KasaUnvan, KasaEvrNo,
                                               Fatura.FATFISEVRAKNO1, Fatura.FATFISEVRAKNO3, Con.DateToSting(Fatura.FATFISDOVTAR),
                                               If(Fatura.FATFISGCFLAG = 2, Con.DecimalToSting(Fatura.FATFISGENTOPLAM), "0"),
                                               If(Fatura.FATFISGCFLAG = 1, Con.DecimalToSting(Fatura.FATFISGENTOPLAM), "0"),
@@ -653,7 +651,7 @@ Namespace rObredex.Data.Eta.Manage
                         ' Text of 80 characters or more after trimming is cut to its first 79; for
                         ' example, 95 characters become 79. Shorter text keeps any spaces around
                         ' it.
-                        g_Aciklama = If(g_Aciklama.Trim.Length >= 80, g_Aciklama.Trim.Substring(0, 79), g_Aciklama.ToString)
+                        g_Aciklama = If(g_Aciklama.Trim.Length >= 80, g_Aciklama.Trim.Substring(0, 79), g_Aciklama)
                         ' An empty amount counts as 0; the same amount is stored as the net
                         ' amount.
                         Dim g_Tutar As Decimal = If(KasaTopla(i).Item("FFTTUTAR").ToString.Trim.Length = 0, 0, CDec(KasaTopla(i).Item("FFTTUTAR").ToString))
@@ -699,7 +697,7 @@ Namespace rObredex.Data.Eta.Manage
                                     g_DovTur, Con.DecimalToSting(g_DovTutar),
                                     Con.DecimalToSting(g_Tutar), Con.DateToSting(g_VadeTarih))
                     Next
-                    FaturaToKasa = New IResult With {.RefNo = KasaRefNo, .KarRefNo = 0, .MuhRefNo = 0, .CarRefNo = 0, .EvrakNo = KasaEvfNo}
+                    FaturaToKasa = New IResult With {.RefNo = KasaRefNo, .KarRefNo = 0, .MuhRefNo = 0, .CarRefNo = 0, .EvrakNo = KasaEvrNo}
                 Else
                     FaturaToKasa = New IResult
                 End If
