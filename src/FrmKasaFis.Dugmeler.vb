@@ -310,7 +310,7 @@ Partial Public Class FrmKasaFis
 	''' The balance follows the focused line's register. It falls back to the header register when
 	''' the line has none or when the handle is negative, meaning no data row is focused.
 	''' </summary>
-	Private Sub GridView1_FocusedRowObjectChanged(ByVal sender As Object, ByVal e As DevExpress.XtraGrid.Views.Base.FocusedRowObjectChangedEventArgs)
+	Private Sub GridViewKasaFisHar_FocusedRowObjectChanged(ByVal sender As Object, ByVal e As DevExpress.XtraGrid.Views.Base.FocusedRowObjectChangedEventArgs)
 		Try
 			Dim KasKod As String = ""
 			If Not GridViewKasaFisHar.FocusedRowHandle < 0 Then

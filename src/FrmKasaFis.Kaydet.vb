@@ -63,7 +63,7 @@ Partial Public Class FrmKasaFis
             Dim KasTarihi As Date = Nothing
             Dim MuhTarihi As Date = Nothing
 
-            ' The text is compared with the number 38, so VB converts it numerically. Only
+            ' The text is compared with the cash-voucher module code (38), so VB converts it numerically. Only
             ' vouchers whose source module is 38 are saved from this screen, and any other source
             ' is refused before any other check.
             If txtkasfiskaynak.Text.Trim <> Enums.Moduller.KasaFis Then
